@@ -1,0 +1,52 @@
+Partial Class OptionsFormOld
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbLow14 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh14 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh24 As System.Windows.Forms.TextBox
+    Friend WithEvents tbLow24 As System.Windows.Forms.TextBox
+    Friend WithEvents tbLow13 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh13 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh23 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelLow23 As System.Windows.Forms.Panel
+    Friend WithEvents tbLow23 As System.Windows.Forms.TextBox
+    Friend WithEvents tbLow12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh12 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh22 As System.Windows.Forms.TextBox
+    Friend WithEvents tbLow22 As System.Windows.Forms.TextBox
+    Friend WithEvents tbLow11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh11 As System.Windows.Forms.TextBox
+    Friend WithEvents tbHigh21 As System.Windows.Forms.TextBox
+    Friend WithEvents tbLow21 As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel21 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblColour4 As System.Windows.Forms.Label
+    Friend WithEvents lblColour1 As System.Windows.Forms.Label
+    Friend WithEvents lblColour3 As System.Windows.Forms.Label
+    Friend WithEvents lblColour0 As System.Windows.Forms.Label
+    Friend WithEvents lblColorLevel0 As System.Windows.Forms.Label
+    Friend WithEvents lblColorLevel1 As System.Windows.Forms.Label
+    Friend WithEvents lblColorLevel2 As System.Windows.Forms.Label
+    Friend WithEvents lblColorLevel3 As System.Windows.Forms.Label
+    Friend WithEvents lblColorLevel4 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblColour2 As System.Windows.Forms.Label
+    Friend WithEvents btnColourLevel4 As System.Windows.Forms.Button
+    Friend WithEvents btnColourLevel3 As System.Windows.Forms.Button
+    Friend WithEvents btnColourLevel2 As System.Windows.Forms.Button
+    Friend WithEvents btnColourLevel1 As System.Windows.Forms.Button
+    Friend WithEvents btnColourLevel0 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel25 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel26 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelLow16 As System.Windows.Forms.Panel
+    Friend WithEvents tbLow16 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelZero6 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel27 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelHigh16 As System.Windows.Forms.Panel
+End Class
