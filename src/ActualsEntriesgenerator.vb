@@ -38,7 +38,7 @@ Public Class ActualsEntriesGenerator
         ' for threading considerations
         Dim periodmin As Decimal = (CommonFunctions.ToCalYr(Args.PeriodYearStart, 1, "", 0) + CommonFunctions.ToCalMQ(1, "", 0) / 100)
         ' Year plus period / 100; year Y with period 12 gives Y.12.
-        Dim periodmax As Decimal = (Args.PeriodYearEnd + Args.PeriodMQEnd() / 100)
+        Dim periodmax As Decimal = (Args.PeriodYearEnd + Args.PeriodMQEnd / 100)
         HFI1.LoadHFI(periodmin, periodmax)
     End Sub
 

@@ -7,6 +7,67 @@ Public Class AppLicKeyClass
     Public Switch3 As Byte
     Public Switch4 As Byte
 
+    Private Const KeyChars As String = "123456789ABCDEFGHJKLMNPQRSTUWXYZ"   'the alphabet of ToByteArrayFromBase32Str
+    Private Const KeyLen As Integer = 31     'characters, giving 19 bytes
+    Private Const DataLen As Integer = 11   'bytes of licence data, followed by the check bytes
+    Private Const CheckLen As Integer = 8
+
+    'Validation ------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' Decodes LicKey (31 characters of the key alphabet, dashes and spaces ignored, any case) into
+    ''' 19 bytes: 0-3 the valid date as a yyyymmdd integer, 4 the licence type, 5-6 the version
+    ''' switch, 7-10 Switch1-4 (all least significant byte first), 11-18 the first 8 bytes of
+    ''' HMAC-SHA256 keyed with Salt over the holder's name and bytes 0-10. The fields are filled
+    ''' only when the check bytes match; any other key returns False.
+    ''' </summary>
+    Public Function ValidateLicence(ByVal Salt As String, ByVal LicHolder As String, ByVal LicKey As String) As Boolean
+
+        If LicHolder Is Nothing OrElse LicHolder = "" OrElse LicKey Is Nothing Then Return False
+
+        Dim Key As String = UCase(Replace(Replace(LicKey, "-", ""), " ", ""))
+        If Len(Key) <> KeyLen Then Return False
+        For i As Integer = 1 To Len(Key)
+            If InStr(KeyChars, Mid(Key, i, 1), CompareMethod.Binary) = 0 Then Return False
+        Next
+
+        Dim b() As Byte = ToByteArrayFromBase32Str(Key)
+        If b.Length <> DataLen + CheckLen Then Return False
+
+        'check bytes: bound to the salt and the holder
+        Dim Msg() As Byte = System.Text.Encoding.UTF8.GetBytes(LicHolder)
+        ReDim Preserve Msg(Msg.Length + DataLen - 1)
+        Array.Copy(b, 0, Msg, Msg.Length - DataLen, DataLen)
+        Dim Hash() As Byte
+        Using h As New System.Security.Cryptography.HMACSHA256(System.Text.Encoding.UTF8.GetBytes(Salt))
+            Hash = h.ComputeHash(Msg)
+        End Using
+        Dim Diff As Integer = 0
+        For i As Integer = 0 To CheckLen - 1
+            Diff = Diff Or (Hash(i) Xor b(DataLen + i))
+        Next
+        If Diff <> 0 Then Return False
+
+        Dim DateInt As Long = b(0) + b(1) * 256L + b(2) * 65536L + b(3) * 16777216L
+        If DateInt > 99991231 Then Return False
+        Dim d As Date
+        Try
+            d = ToDateTime(CInt(DateInt))
+        Catch ex As ArgumentOutOfRangeException
+            Return False
+        End Try
+
+        ValidDate = d
+        LicenceType = b(4)
+        VersionSwitch = b(5) + b(6) * 256
+        Switch1 = b(7)
+        Switch2 = b(8)
+        Switch3 = b(9)
+        Switch4 = b(10)
+        Return True
+
+    End Function
+
     'Common codes ----------------------------------------------------------------------------------
 
     Private Function ToByteArrayFromBase32Str(ByVal Base32Str As String) As Byte()

@@ -54,4 +54,75 @@ Friend Class BizBullet
         Me.Style3D = Style3D
     End Sub
 
+    ''' <summary>
+    ''' Draws Image (a new Width x Height bitmap) from the properties: the shape inset by
+    ''' BorderMargin with corners of radius CornerRounding, filled with the Top/Bottom gradient
+    ''' when either is visible or else with BackColor, a light upper half when Style3D, the border
+    ''' and the centred Txt, then RotateFlip. The previous Image is left as it is, since grids may
+    ''' still show it.
+    ''' </summary>
+    Public Sub Refresh()
+        Dim bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1), PixelFormat.Format32bppArgb)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.SmoothingMode = SmoothingMode.AntiAlias
+            g.TextRenderingHint = TextRenderingHint.AntiAliasGridFit
+
+            Dim rect As New Rectangle(BorderMargin, BorderMargin, bmp.Width - 2 * BorderMargin - 1, bmp.Height - 2 * BorderMargin - 1)
+            If rect.Width < 1 OrElse rect.Height < 1 Then rect = New Rectangle(0, 0, bmp.Width, bmp.Height)
+
+            Using path As GraphicsPath = ShapePath(rect)
+                If BackColorTop.A > 0 OrElse BackColorBottom.A > 0 Then
+                    Using br As New LinearGradientBrush(rect, BackColorTop, BackColorBottom, LinearGradientMode.Vertical)
+                        g.FillPath(br, path)
+                    End Using
+                ElseIf BackColor.A > 0 Then
+                    Using br As New SolidBrush(BackColor)
+                        g.FillPath(br, path)
+                    End Using
+                End If
+
+                If Style3D Then
+                    Dim upper As New Rectangle(rect.X, rect.Y, rect.Width, Math.Max(rect.Height \ 2, 1))
+                    Using br As New LinearGradientBrush(upper, Color.FromArgb(140, Color.White), Color.FromArgb(20, Color.White), LinearGradientMode.Vertical)
+                        g.SetClip(path)
+                        g.FillRectangle(br, upper)
+                        g.ResetClip()
+                    End Using
+                End If
+
+                If BorderThickness > 0 AndAlso BorderColor.A > 0 Then
+                    Using pn As New Pen(BorderColor, BorderThickness)
+                        g.DrawPath(pn, path)
+                    End Using
+                End If
+            End Using
+
+            If Txt <> "" Then
+                Using br As New SolidBrush(ForeColor), sf As New StringFormat
+                    sf.Alignment = StringAlignment.Center
+                    sf.LineAlignment = StringAlignment.Center
+                    g.DrawString(Txt, TxtFont, br, New RectangleF(0, 0, bmp.Width, bmp.Height), sf)
+                End Using
+            End If
+        End Using
+
+        bmp.RotateFlip(RotateFlip)
+        Image = bmp
+    End Sub
+
+    Private Function ShapePath(ByVal rect As Rectangle) As GraphicsPath
+        Dim path As New GraphicsPath
+        Dim d As Integer = Math.Min(2 * CornerRounding, Math.Min(rect.Width, rect.Height))
+        If d < 1 Then
+            path.AddRectangle(rect)
+        Else
+            path.AddArc(rect.X, rect.Y, d, d, 180, 90)
+            path.AddArc(rect.Right - d, rect.Y, d, d, 270, 90)
+            path.AddArc(rect.Right - d, rect.Bottom - d, d, d, 0, 90)
+            path.AddArc(rect.X, rect.Bottom - d, d, d, 90, 90)
+            path.CloseFigure()
+        End If
+        Return path
+    End Function
+
 End Class

@@ -674,7 +674,7 @@ Module CommonFunctions
     ''' depending on ReturnSameIfNoSuchAcct. An empty FSI returns the ID only when
     ''' ReturnSameIfFSIUnassigned is set.
     ''' </summary>
-    Public Function GetFSI(ByVal AccountID As String, ByVal ReturnSameIfFSIUnassigned As Boolean, ByVal ReturnSameIfNoSuchAcct As Boolean) As String
+    Public Function GetFSI(ByVal AccountID As String, ByVal ReturnSameIfFSIUnassigned As Boolean, Optional ByVal ReturnSameIfNoSuchAcct As Boolean = False) As String
 
         Dim dtAcct As MainStorageDataSet.AccountsRow
 

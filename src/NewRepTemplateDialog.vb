@@ -135,7 +135,7 @@ Public Class NewRepTemplateDialog
                 AllOK = False
                 MsgBox(My.Resources.StructureFormMsgFieldObligatory, MsgBoxStyle.Exclamation, My.Application.Info.Title)
 
-            ElseIf IsNumeric(Left(.Text, 1)) Then
+            ElseIf IsNumeric(Strings.Left(.Text, 1)) Then
                 AllOK = False
                 MsgBox(My.Resources.AllFormsMsgValidationError, MsgBoxStyle.Exclamation, My.Application.Info.Title)
             End If

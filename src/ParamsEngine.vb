@@ -220,7 +220,7 @@ Public Class ParamsEngine
             ' ---------
             If Tabs.ActiveTab Is Nothing Then Return False
             ' If the active tab's Name or Tag fails the numeric checks, -1 is used as the dock ID.
-            Dim OldRow As MainStorageDataSet.FinRepViewsRow = RepViewerCommon.GetFinRepViewRow(RepViewerForm.RVD.Item(GetActiveTabDockID).RepViewID)
+            Dim OldRow As MainStorageDataSet.FinRepViewsRow = RepViewerCommon.GetFinRepViewRow(RepViewerForm.RVD(GetActiveTabDockID).RepViewID)
             If OldRow Is Nothing Then Return False
 
             With NewViewRow
@@ -266,7 +266,7 @@ Public Class ParamsEngine
                 .CCID = ""
                 ' Inverse of the Choose mapping in LoadViewParams. A setting other than 1, 1000 or
                 ' 1000000 matches no pair, and Switch returns Nothing.
-                .ProjStatus = Switch(My.Settings.p_CurrencyPresentationMultiple = 1, 0, My.Settings.p_CurrencyPresentationMultiple = 1000, 1, My.Settings.p_CurrencyPresentationMultiple = 1000000, 2)
+                .ProjStatus = Interaction.Switch(My.Settings.p_CurrencyPresentationMultiple = 1, 0, My.Settings.p_CurrencyPresentationMultiple = 1000, 1, My.Settings.p_CurrencyPresentationMultiple = 1000000, 2)
                 .ProjID = My.Settings.p_CurrencyPresentationSymbol
 
                 ' Reporting
@@ -332,7 +332,7 @@ Public Class ParamsEngine
             .CCID = CCID
 
             ' Reporting
-            .ProjStatus = Switch(Multiplier = 1, 0, Multiplier = 1000, 1, Multiplier = 1000000, 2)
+            .ProjStatus = Interaction.Switch(Multiplier = 1, 0, Multiplier = 1000, 1, Multiplier = 1000000, 2)
             .ProjID = Currency
             .ColCumYN = ColCumYN
             .ColSetup = ColSetup

@@ -134,6 +134,14 @@ Public Class QuickSearchPanelControl
         OwnerPanel.Controls.Add(Me)
     End Sub
 
+    ''' <summary>
+    ''' Draws a thin frame around the panel that hosts the grid.
+    ''' </summary>
+    Private Sub TableLayoutPanel2_Paint(sender As Object, e As PaintEventArgs)
+        Dim P As Control = CType(sender, Control)
+        e.Graphics.DrawRectangle(Pens.Gainsboro, 0, 0, P.Width - 1, P.Height - 1)
+    End Sub
+
 
 
 #Region "Grid Handlers"

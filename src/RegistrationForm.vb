@@ -54,7 +54,7 @@ Public Class RegistrationForm
         Else
 
             Dim kchk As New AppLicKeyClass
-            Dim chkresult As Boolean = kchk.ValidateLicence("LICENCE_SECRET_PLACEHOLDER", tbLicensee.Text, tbKey.Text)
+            Dim chkresult As Boolean = kchk.ValidateLicence(SStr, tbLicensee.Text, tbKey.Text)
 
             If chkresult Then
                 Dim validdate As Date = kchk.ValidDate

@@ -129,4 +129,13 @@ Module RepViewerCommon
         End With
     End Function
 
+    ''' <summary>
+    ''' Line kinds of engine X (view type 0), with the report type codes of engine Z.
+    ''' </summary>
+    Public Enum ViewTypes
+        Other = 0
+        Bal = ReportType.BalanceSheet
+        PL = ReportType.DetailedIncomeStatement
+    End Enum
+
 End Module

@@ -12,6 +12,22 @@ Public Class ScannerListEngine
     Dim CurrentModifiedDate As DateTime
     Dim ErrorTxt() As String
 
+    Public Sub New(ByVal SF As ScannerForm)
+        Me.SF = SF
+        Tmr = New Timer
+        BW = New System.ComponentModel.BackgroundWorker
+        ListStatusExcelReader = New ScannerExcelReaderClass
+        ' Remembered file dates, keyed by model id for Rows.Find.
+        dtPreviousModifiedDate = New DataTable
+        With dtPreviousModifiedDate
+            .Columns.Add("ModelID", GetType(Long))
+            .Columns.Add("PrevModifDate", GetType(DateTime))
+            .PrimaryKey = New DataColumn() {.Columns("ModelID")}
+        End With
+        ' Indexed by the reader's ErrorCode, as in ScannerEntriesGenerator.
+        ErrorTxt = My.Resources.ServiceScannerErrorTxt.Split(";"c)
+    End Sub
+
     Public Sub Start()
         Tmr.Interval = 1000 * TmrIntervalInSec
         Tmr.Start()

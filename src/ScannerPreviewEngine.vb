@@ -21,6 +21,14 @@ Public Class ScannerPreviewEngine
     Dim CurrentModifiedDate As DateTime
 
 
+    Public Sub New(ByVal SF As ScannerForm)
+        Me.SF = SF
+        Tmr = New Timer
+        BW = New System.ComponentModel.BackgroundWorker
+        PreviewExcelReader = New ScannerExcelReaderClass
+    End Sub
+
+
     Public Sub Start()
         Tmr.Interval = 1000 * TmrIntervalInSec
         Tmr.Start()

@@ -234,4 +234,12 @@ Module ServiceMasterData
 
     'end LiveScanModels data //////////////////////////////////////////////////////////////////////////////////////////////////////////////
 
+    ''' <summary>
+    ''' LiveScanModels.StatusCode. New rows start Undefined (0); the scanner sets 1 for a
+    ''' missing workbook and the reader's error codes.
+    ''' </summary>
+    Public Enum EpmTrScanWbkStatCodeEnum As Byte
+        Undefined = 0
+    End Enum
+
 End Module

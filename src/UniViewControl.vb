@@ -459,7 +459,7 @@ Partial Public Class UniViewControl
                     ' maximum of 12, period 3 gives cy & PerType & "03". With a maximum of 4, it
                     ' stays "3". The name doubles as the DataPropertyName, so the engine table
                     ' must use the same spelling.
-                    per = cy & PerType & Right("0" + CStr(cm), Len(Format(My.Settings.p_PeriodMQMax, "")))
+                    per = cy & PerType & Strings.Right("0" + CStr(cm), Len(Format(My.Settings.p_PeriodMQMax, "")))
                     ' Column naming by view type: types 0, 2 and 4 bind the bare period name.
                     ' Types 1 and 3 bind A, B, D and R prefixed names for the two versions, the
                     ' variance and the % variance. Type 3 shows only A.

@@ -1,5 +1,6 @@
 Imports System.Deployment.Application
 Imports System.ComponentModel
+Imports SolnoLix.AppLog
 
 Module UpdateEngine
     Dim sizeOfUpdate As Long
