@@ -108,7 +108,7 @@ Public Class ImportFromExcelWizard
          .Text = "" ' hide duplicate form title
 			.ControlBox = False
          Me.TableLayoutPanelHost.Controls.Add(HeadersSetupForm)
-         .Show(Me) ' show inside the layout panel in parent
+         .Show() ' show inside the layout panel in parent
 		End With
       ' Loads the field lists for the current module and layout into the hosted header form.
       Me.ReloadHeaders()                ' get headers into head form

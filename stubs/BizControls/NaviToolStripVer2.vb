@@ -102,6 +102,10 @@ Namespace BizControls
             DrawTab(e, False, e.Item.Selected OrElse e.Item.Pressed)
         End Sub
 
+        Protected Overrides Sub OnRenderItemBackground(ByVal e As ToolStripItemRenderEventArgs)
+            If Not TypeOf e.ToolStrip Is NaviToolStripVer2 Then MyBase.OnRenderItemBackground(e)
+        End Sub
+
         Protected Overrides Sub OnRenderItemText(ByVal e As ToolStripItemTextRenderEventArgs)
             Dim ts As NaviToolStripVer2 = TryCast(e.ToolStrip, NaviToolStripVer2)
             Dim b As ToolStripButton = TryCast(e.Item, ToolStripButton)

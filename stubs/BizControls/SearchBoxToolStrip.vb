@@ -47,19 +47,18 @@ Namespace BizControls
             MyBase.New()
             GripStyle = ToolStripGripStyle.Hidden
             CanOverflow = False
-            Padding = New Padding(4, 2, 4, 2)
+            Padding = New Padding(3, 1, 3, 1)
 
             b_SearchBox = New ToolStripTextBox() With {.AutoSize = False, .BorderStyle = BorderStyle.None,
-                                                        .Margin = New Padding(6, 3, 2, 3), .Name = "SearchBox"}
+                                                        .Margin = New Padding(6, 0, 2, 0), .Name = "SearchBox"}
             ClearButton = New ToolStripButton() With {.DisplayStyle = ToolStripItemDisplayStyle.Image,
                                                       .Image = MakeClearImage(), .AutoToolTip = False,
                                                       .Margin = New Padding(0, 1, 2, 1), .Visible = False,
                                                       .Alignment = ToolStripItemAlignment.Right, .Name = "ClearButton"}
             Items.AddRange(New ToolStripItem() {b_SearchBox, ClearButton})
-
             AddHandler b_SearchBox.TextChanged, AddressOf SearchBox_TextChanged
-            AddHandler b_SearchBox.Enter, AddressOf SearchBox_Enter
-            AddHandler b_SearchBox.Leave, AddressOf SearchBox_Leave
+            AddHandler b_SearchBox.TextBox.GotFocus, AddressOf SearchBox_Enter
+            AddHandler b_SearchBox.TextBox.LostFocus, AddressOf SearchBox_Leave
             AddHandler b_SearchBox.KeyDown, AddressOf SearchBox_KeyDown
             AddHandler ClearButton.Click, AddressOf ClearButton_Click
 
@@ -169,11 +168,11 @@ Namespace BizControls
 
         ''' <summary>The box takes all the width the clear button leaves.</summary>
         Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
-            If Not InLayout Then
+            If Not InLayout AndAlso b_SearchBox IsNot Nothing AndAlso ClearButton IsNot Nothing Then
                 InLayout = True
                 Try
                     Dim W As Integer = DisplayRectangle.Width - b_SearchBox.Margin.Horizontal - ClearButton.Width - ClearButton.Margin.Horizontal
-                    Dim H As Integer = Math.Max(b_SearchBox.TextBox.PreferredHeight, 16)
+                    Dim H As Integer = b_SearchBox.TextBox.PreferredHeight
                     Dim NewSize As New Size(Math.Max(W, 30), H)
                     If b_SearchBox.Size <> NewSize Then b_SearchBox.Size = NewSize
                 Finally
@@ -228,7 +227,7 @@ Namespace BizControls
                 e.Graphics.FillRectangle(b, New Rectangle(Point.Empty, ts.Size))
             End Using
             Dim Box As ToolStripTextBox = ts.SearchBox
-            Dim Frame As New Rectangle(2, Math.Max(1, Box.Bounds.Top - 3), ts.Width - 5, Math.Min(ts.Height - 3, Box.Bounds.Height + 5))
+            Dim Frame As New Rectangle(1, 0, ts.Width - 3, ts.Height - 1)
             Dim Hot As Boolean = StateSel OrElse Box.Focused
             BizPaint.FillRound(e.Graphics, Frame, CornerRounding, BackColorSearchBox, BackColorSearchBox, If(Hot, BorderHighlightColor, BorderColor))
         End Sub

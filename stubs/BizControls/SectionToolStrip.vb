@@ -152,6 +152,12 @@ Namespace BizControls
             MyBase.OnRenderButtonBackground(e)
         End Sub
 
+        Protected Overrides Sub OnRenderItemBackground(ByVal e As ToolStripItemRenderEventArgs)
+            ' Buttons and labels sit on the section's body; their BackColor is the bullet/header colour.
+            If SectionCore.Of(e.ToolStrip) IsNot Nothing AndAlso (TypeOf e.Item Is ToolStripButton OrElse TypeOf e.Item Is ToolStripLabel) Then Return
+            MyBase.OnRenderItemBackground(e)
+        End Sub
+
         Protected Overrides Sub OnRenderLabelBackground(ByVal e As ToolStripItemRenderEventArgs)
             If SectionCore.Of(e.ToolStrip) IsNot Nothing Then Return ' labels sit on the section's body
             MyBase.OnRenderLabelBackground(e)

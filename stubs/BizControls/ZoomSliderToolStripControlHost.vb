@@ -43,7 +43,7 @@ Namespace BizControls
                 .Padding = New Padding(0)
                 .Renderer = New BizZoomChildRenderer()
             End With
-            PercentLabel = New ToolStripLabel("100%") With {.AutoSize = False, .Width = 42,
+            PercentLabel = New ToolStripLabel("100%") With {.AutoSize = False, .Width = 48,
                                                            .TextAlign = ContentAlignment.MiddleRight, .ToolTipText = "100%"}
             Dim Minus As New ToolStripButton() With {.DisplayStyle = ToolStripItemDisplayStyle.Image,
                                                      .Image = MakeSignImage(False), .AutoToolTip = False}
