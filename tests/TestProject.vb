@@ -22,3 +22,26 @@ Friend Module TestProject
     End Function
 
 End Module
+
+''' <summary>
+''' Answers the next modal dialog of type T that opens: Seen gets the form once it is shown, then
+''' the dialog closes with Result.
+''' </summary>
+Friend Module DialogAnswer
+
+    Friend Sub AnswerDialog(Of T As Form)(ByVal Result As DialogResult, Optional ByVal Seen As Action(Of T) = Nothing)
+        Dim Tmr As New Timer With {.Interval = 200}
+        AddHandler Tmr.Tick, Sub()
+                                 For Each F As Form In Application.OpenForms
+                                     If TypeOf F Is T AndAlso F.Visible Then
+                                         Tmr.Stop()
+                                         If Seen IsNot Nothing Then Seen(CType(F, T))
+                                         F.DialogResult = Result
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        Tmr.Start()
+    End Sub
+
+End Module

@@ -49,8 +49,9 @@ Namespace BizControls
             CanOverflow = False
             Padding = New Padding(3, 1, 3, 1)
 
-            b_SearchBox = New ToolStripTextBox() With {.AutoSize = False, .BorderStyle = BorderStyle.None,
-                                                        .Margin = New Padding(6, 0, 2, 0), .Name = "SearchBox"}
+            b_SearchBox = New ToolStripTextBox() With {.AutoSize = False, .BorderStyle = BorderStyle.FixedSingle,
+                                                        .Margin = New Padding(6, 0, 2, 0), .Name = "SearchBox",
+                                                        .Size = New Size(150, 20)}
             ClearButton = New ToolStripButton() With {.DisplayStyle = ToolStripItemDisplayStyle.Image,
                                                       .Image = MakeClearImage(), .AutoToolTip = False,
                                                       .Margin = New Padding(0, 1, 2, 1), .Visible = False,
@@ -173,8 +174,10 @@ Namespace BizControls
                 Try
                     Dim W As Integer = DisplayRectangle.Width - b_SearchBox.Margin.Horizontal - ClearButton.Width - ClearButton.Margin.Horizontal
                     Dim H As Integer = b_SearchBox.TextBox.PreferredHeight
-                    Dim NewSize As New Size(Math.Max(W, 30), H)
-                    If b_SearchBox.Size <> NewSize Then b_SearchBox.Size = NewSize
+                    Dim NewSize As New Size(W, H)
+                    If W > 30 AndAlso b_SearchBox.Size <> NewSize Then b_SearchBox.Size = NewSize
+                    ' Mono's host keeps the control's own size, so the box gets the width directly too.
+                    If W > 30 AndAlso b_SearchBox.TextBox.Width <> W Then b_SearchBox.TextBox.Width = W
                 Finally
                     InLayout = False
                 End Try

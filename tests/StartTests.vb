@@ -1,0 +1,79 @@
+Imports System.Deployment.Application
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub FreeEditionPassesTheLicenceCheck()
+        My.Settings.AppLicKey = LicEvaluator.AppLicFreeKey
+        Assert.True(LicEvaluator.LicEvaluated())
+        Assert.Equal(AppEditionEnum.FREE, AppEdition)
+    End Sub
+
+    <Fact>
+    Public Sub KeysThatDoNotCheckOutAreRefused()
+        Dim Key As New AppLicKeyClass
+        For Each k As String In {"", "ABC", "0OIV0OIV0OIV0OIV0OIV0OIV0OIV0OI", "123456789ABCDEFGHJKLMNPQRSTUWXY",
+                                 "123456789ABCDEFGHJKLMNPQRSTUWXYZ12"}
+            Assert.False(Key.ValidateLicence(LicEvaluator.SStr, "Holder", k), k)
+        Next
+        Assert.False(Key.ValidateLicence(LicEvaluator.SStr, "", "123456789ABCDEFGHJKLMNPQRSTUWXY"))
+    End Sub
+
+    <Fact>
+    Public Sub AppStartLoadsTheProject()
+        TestProject.Create("Start")
+        My.Settings.p_EntityNameShort = "ACME"
+        SettingsManager.PersistProjectSettings()
+
+        My.Settings.p_EntityNameShort = ""
+        My.Settings.AppNeedsRecalculate = True
+        ProjectDbLoaded = False
+        ExecRqTrRecalcAll = False
+        AppFrame.AppStart()
+
+        Assert.Equal("ACME", My.Settings.p_EntityNameShort)
+        Assert.True(ProjectDbLoaded)
+        Assert.True(ExecRqTrRecalcAll)
+    End Sub
+
+    <Fact>
+    Public Sub UnhandledErrorReachesTheErrorLog()
+        Dim Folder As String = TestProject.Create("Err")
+        AppLog.Initialize()
+        AppFrame.RegisterExceptionHandlers()
+        Try
+            AnswerDialog(Of FatalErrorDialog)(DialogResult.Ignore)
+            Application.OnThreadException(New InvalidOperationException("Boom 42"))
+        Finally
+            AppFrame.UnregisterExceptionHandlers()
+        End Try
+        Assert.Contains(Directory.GetFiles(Path.Combine(Folder, "Errors")), Function(f) File.ReadAllText(f).Contains("Boom 42"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckOffersOnlyANewerVersion()
+        Dim Server As String = Path.Combine(Path.GetTempPath(), "SolnoLixUpdate" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(Server)
+        Environment.SetEnvironmentVariable("SOLNOLIX_DEPLOYMENT_FOLDER", Server)
+        Try
+            Dim Current As Version = ApplicationDeployment.CurrentDeployment.CurrentVersion
+            Dim Offered As String = Nothing
+            My.Settings.AppUpdateCheckOnStartupYN = True
+
+            File.WriteAllText(Path.Combine(Server, "version.txt"), Current.ToString)
+            My.Settings.AppUpdateLastCheck = Date.MinValue
+            AnswerDialog(Of UpdateAvailableForm)(DialogResult.No, Sub(f) Offered = f.lblAvailableVersion.Text)
+            Assert.False(UpdateEngine.CheckForNewVersion(True, False))
+            Assert.Null(Offered)
+
+            Dim Newer As New Version(Current.Major, Current.Minor, Current.Build, Current.Revision + 1)
+            File.WriteAllText(Path.Combine(Server, "version.txt"), Newer.ToString)
+            My.Settings.AppUpdateLastCheck = Date.MinValue
+            Assert.False(UpdateEngine.CheckForNewVersion(True, False))
+            Assert.Contains(String.Format("{0}.{1}.{2}", Newer.Major, Newer.Minor, Newer.Revision), Offered)
+        Finally
+            Environment.SetEnvironmentVariable("SOLNOLIX_DEPLOYMENT_FOLDER", Nothing)
+        End Try
+    End Sub
+
+End Class
