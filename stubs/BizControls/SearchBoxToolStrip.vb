@@ -34,7 +34,7 @@ Namespace BizControls
 
         Public Event SearchTextChanged(ByRef sender As Object, ByRef e As SearchEventArgs)
 
-        Private ReadOnly b_SearchBox As ToolStripTextBox
+        Private ReadOnly b_SearchBox As BizSearchTextBox
         Private ReadOnly ClearButton As ToolStripButton
         Private b_MyRenderer As SearchBoxRenderer
         Private b_PromptTxt As String = ""
@@ -49,7 +49,7 @@ Namespace BizControls
             CanOverflow = False
             Padding = New Padding(3, 1, 3, 1)
 
-            b_SearchBox = New ToolStripTextBox() With {.AutoSize = False, .BorderStyle = BorderStyle.FixedSingle,
+            b_SearchBox = New BizSearchTextBox() With {.AutoSize = False, .BorderStyle = BorderStyle.None,
                                                         .Margin = New Padding(6, 0, 2, 0), .Name = "SearchBox",
                                                         .Size = New Size(150, 20)}
             ClearButton = New ToolStripButton() With {.DisplayStyle = ToolStripItemDisplayStyle.Image,
@@ -174,10 +174,8 @@ Namespace BizControls
                 Try
                     Dim W As Integer = DisplayRectangle.Width - b_SearchBox.Margin.Horizontal - ClearButton.Width - ClearButton.Margin.Horizontal
                     Dim H As Integer = b_SearchBox.TextBox.PreferredHeight
-                    Dim NewSize As New Size(W, H)
-                    If W > 30 AndAlso b_SearchBox.Size <> NewSize Then b_SearchBox.Size = NewSize
-                    ' Mono's host keeps the control's own size, so the box gets the width directly too.
-                    If W > 30 AndAlso b_SearchBox.TextBox.Width <> W Then b_SearchBox.TextBox.Width = W
+                    If W > 30 Then b_SearchBox.WantedWidth = W
+                    If b_SearchBox.TextBox.Height <> H Then b_SearchBox.TextBox.Height = H
                 Finally
                     InLayout = False
                 End Try
@@ -201,6 +199,22 @@ Namespace BizControls
             End Using
             Return bmp
         End Function
+    End Class
+
+    ''' <summary>The box of SearchBoxToolStrip: as wide as the strip allows (Mono sizes a ToolStripTextBox by its text).</summary>
+    Friend Class BizSearchTextBox
+        Inherits ToolStripTextBox
+
+        Friend WantedWidth As Integer = 150
+
+        Public Overrides Function GetPreferredSize(ByVal constrainingSize As Size) As Size
+            Return New Size(WantedWidth, TextBox.Height)
+        End Function
+
+        Protected Overrides Sub OnBoundsChanged()
+            If TextBox.Width <> Bounds.Width Then TextBox.Width = Bounds.Width
+            MyBase.OnBoundsChanged()
+        End Sub
     End Class
 
     ''' <summary>Draws the frame of a SearchBoxToolStrip's box: BorderHighlightColor while the box has the focus or a search is active (StateSel).</summary>
