@@ -103,6 +103,7 @@ Public Class MainWindow
             AppStarted = True
 
         End If
+        SwitchNaviToolStrip(ProjectDbLoaded)
 
     End Sub
 

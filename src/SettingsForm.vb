@@ -46,27 +46,27 @@ Public Class SettingsForm
         ' An empty name, or one not listed below, opens the first menu item. Names match
         ' regardless of case.
         If StartPageName = "" Then 'имя страницы не передано, нажимаем на самую верхнюю кнопку меню
-            ToolStrip1.Items(0).PerformClick()
+            ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(ToolStrip1.Items(0)))
         Else
             Select Case StartPageName.ToLower 'переход на страницу настроек согласно имени
                 Case "General".ToLower
-                    tsbtnPageGeneral.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPageGeneral))
                 Case "Period".ToLower
-                    tsbtnPagePeriod.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPagePeriod))
                 Case "XLSync".ToLower
-                    tsbtnPageXLSync.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPageXLSync))
                 Case "PublishToExcel".ToLower
-                    tsbtnPagePublishToExcel.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPagePublishToExcel))
                 Case "Thresholds".ToLower
-                    tsbtnPageThresholds.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPageThresholds))
                 Case "RepLines".ToLower
-                    tsbtnPageRepLines.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPageRepLines))
                 Case "GUI".ToLower
-                    tsbtnPageGUI.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPageGUI))
                 Case "Advanced".ToLower
-                    tsbtnPageAdvanced.PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(tsbtnPageAdvanced))
                 Case Else 'нажимаем на самую верхнюю кнопку меню
-                    ToolStrip1.Items(0).PerformClick()
+                    ToolStrip1_ItemClicked(ToolStrip1, New ToolStripItemClickedEventArgs(ToolStrip1.Items(0)))
             End Select
         End If
     End Sub

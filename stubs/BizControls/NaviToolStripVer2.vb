@@ -42,6 +42,25 @@ Namespace BizControls
                 Invalidate()
             End Set
         End Property
+
+        ' A button's PerformClick raises ItemClicked as a mouse click does (the program switches
+        ' modules that way); Mono's ToolStripItem.PerformClick raises only the item's Click.
+        Private ItemClickRaised As ToolStripItem
+
+        Protected Overrides Sub OnItemAdded(ByVal e As ToolStripItemEventArgs)
+            MyBase.OnItemAdded(e)
+            AddHandler e.Item.Click, AddressOf Item_Click
+        End Sub
+
+        Protected Overrides Sub OnItemClicked(ByVal e As ToolStripItemClickedEventArgs)
+            ItemClickRaised = e.ClickedItem
+            MyBase.OnItemClicked(e)
+        End Sub
+
+        Private Sub Item_Click(ByVal sender As Object, ByVal e As EventArgs)
+            If ItemClickRaised IsNot sender Then OnItemClicked(New ToolStripItemClickedEventArgs(CType(sender, ToolStripItem)))
+            ItemClickRaised = Nothing
+        End Sub
     End Class
 
     ''' <summary>Renderer of NaviToolStripVer2: gradient background, a base line, buttons as tabs.</summary>
