@@ -154,7 +154,6 @@ Public Class AssumptionSheetWizard
         BindingAcct.DataSource = ServiceMasterData.dtAccounts
         With dgvAcct
             .AutoGenerateColumns = False
-            .DataSource = BindingAcct
         End With
 
         AcctID.DataPropertyName = ServiceMasterData.dtAccounts.AccountIDColumn.ColumnName
@@ -162,11 +161,11 @@ Public Class AssumptionSheetWizard
         AcctDescr1.DataPropertyName = ServiceMasterData.dtAccounts.Description1Column.ColumnName
         AcctDescr2.DataPropertyName = ServiceMasterData.dtAccounts.Description2Column.ColumnName
         AcctType.DataPropertyName = ServiceMasterData.dtAccounts.AccountTypeColumn.ColumnName
+        dgvAcct.DataSource = BindingAcct
 
         BindingCC.DataSource = ServiceMasterData.dtCentres
         With dgvCC
             .AutoGenerateColumns = False
-            .DataSource = BindingCC
         End With
 
         CentreID.DataPropertyName = ServiceMasterData.dtCentres.CentreIDColumn.ColumnName
@@ -174,15 +173,16 @@ Public Class AssumptionSheetWizard
         CentreDescr.DataPropertyName = ServiceMasterData.dtCentres.DescriptionColumn.ColumnName
         CentreManager.DataPropertyName = ServiceMasterData.dtCentres.ManagerColumn.ColumnName
         CentreBusinessUnit.DataPropertyName = ServiceMasterData.dtCentres.BusinessUnitColumn.ColumnName
+        dgvCC.DataSource = BindingCC
 
         BindingScen.DataSource = ServiceMasterData.dtScenarios
         With dgvScen
             .AutoGenerateColumns = False
-            .DataSource = BindingScen
         End With
 
         ScenID.DataPropertyName = ServiceMasterData.dtScenarios.ScenarioIDColumn.ColumnName
         ScenDescr.DataPropertyName = ServiceMasterData.dtScenarios.DescriptionColumn.ColumnName
+        dgvScen.DataSource = BindingScen
 
         ' {0} receives the escaped search text; the column names must match those of the bound
         ' tables.
@@ -724,10 +724,11 @@ Public Class AssumptionSheetWizard
             Case Else
         End Select
 
-        If dgv.SelectedRows.Count > 0 AndAlso e.RowIndex = dgv.SelectedRows(0).Index AndAlso e.ColumnIndex = ix Then
-            dgv(ix, e.RowIndex).Value = imgAdd
+        If e.ColumnIndex <> ix Then Exit Sub
+        If dgv.SelectedRows.Count > 0 AndAlso e.RowIndex = dgv.SelectedRows(0).Index Then
+            e.Value = imgAdd
         Else
-            dgv(ix, e.RowIndex).Value = imgNone
+            e.Value = imgNone
         End If
 
     End Sub

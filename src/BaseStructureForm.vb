@@ -132,7 +132,6 @@ Public Class BaseStructureForm
             ' Columns are not generated automatically, so only the designer columns appear. Each
             ' one is mapped through DataPropertyName below.
             .AutoGenerateColumns = False
-            .DataSource = binding1
         End With
 
         AccountID.DataPropertyName = ServiceMasterData.dtAccounts.AccountIDColumn.ColumnName
@@ -142,6 +141,7 @@ Public Class BaseStructureForm
         AccountType.DataPropertyName = ServiceMasterData.dtAccounts.AccountTypeColumn.ColumnName
         AccountStatusCode.DataPropertyName = ServiceMasterData.dtAccounts.StatusCodeColumn.ColumnName
         AccountStatusDescription.DataPropertyName = ServiceMasterData.dtAccounts.StatusDescriptionColumn.ColumnName
+        DataGridView1.DataSource = binding1
         ' The status description is hidden but still bound. The accounts DataError handler writes
         ' to it.
         AccountStatusDescription.Visible = False
@@ -150,7 +150,6 @@ Public Class BaseStructureForm
 
         With DataGridView2
             .AutoGenerateColumns = False
-            .DataSource = binding2
         End With
 
         CentreID.DataPropertyName = ServiceMasterData.dtCentres.CentreIDColumn.ColumnName
@@ -160,19 +159,20 @@ Public Class BaseStructureForm
         BusinessUnit.DataPropertyName = ServiceMasterData.dtCentres.BusinessUnitColumn.ColumnName
         CentreStatusCode.DataPropertyName = ServiceMasterData.dtCentres.StatusCodeColumn.ColumnName
         CentreStatusDescription.DataPropertyName = ServiceMasterData.dtCentres.StatusDescriptionColumn.ColumnName
+        DataGridView2.DataSource = binding2
         CentreStatusDescription.Visible = False
 
         binding3.DataSource = ServiceMasterData.dtScenarios
 
         With DataGridView3
             .AutoGenerateColumns = False
-            .DataSource = binding3
         End With
 
         ScenarioID.DataPropertyName = ServiceMasterData.dtScenarios.ScenarioIDColumn.ColumnName
         ScenarioDescription.DataPropertyName = ServiceMasterData.dtScenarios.DescriptionColumn.ColumnName
         ScenarioStatusCode.DataPropertyName = ServiceMasterData.dtScenarios.StatusCodeColumn.ColumnName
         ScenarioStatusDescription.DataPropertyName = ServiceMasterData.dtScenarios.StatusDescriptionColumn.ColumnName
+        DataGridView3.DataSource = binding3
         ScenarioStatusDescription.Visible = False
 
         ' The names inside these patterns must match the table column names. A wrong name makes

@@ -2849,6 +2849,14 @@ Partial Public Class MainStorageDataSet
             Me.columnDescription1.MaxLength = 160
             Me.columnDescription2.MaxLength = 160
             Me.columnLineType.MaxLength = 1
+            Me.columnSubtract.DefaultValue = CType(false,Boolean)
+            Me.columnReverse.DefaultValue = CType(false,Boolean)
+            Me.columnHidden.DefaultValue = CType(false,Boolean)
+            Me.columnThrIsAmount.DefaultValue = CType(false,Boolean)
+            Me.columnLineColour.DefaultValue = CType(0,Integer)
+            Me.columnLineStyle.DefaultValue = CType(0,Short)
+            Me.columnStatusCode.DefaultValue = CType(0,Short)
+            Me.columnLineFunction.DefaultValue = CType(0,Short)
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

@@ -404,6 +404,9 @@ Public Class MainWindow
         If Not ActiveForm Is Nothing Then
 
             ' Swap Form1s
+            ' Settings pages reload from inside their modal dialog; Mono disables the main window and
+            ' its module then, and ignores Close on a disabled form.
+            Me.Enabled = True : ActiveForm.Enabled = True
             ActiveForm.Close()
 
             ' Waits until the closed form has left the panel before the new instance is added.

@@ -44,6 +44,8 @@ Public Class PublishToExcelClass
         End If
         rowscount = dgv.Rows.Count
         If rowscount = 0 Then Exit Sub
+        ' Mono's GetFirstColumn/GetLastColumn/GetNextColumn return Nothing, so the visible columns are listed here in display order.
+        Dim visCols As List(Of DataGridViewColumn) = dgv.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
         'Create Excel File by applying GemBox, set the FreeLimitReached event handler
         AddHandler SpreadsheetInfo.FreeLimitReached, AddressOf LimitReached
 
@@ -68,7 +70,7 @@ Public Class PublishToExcelClass
 
         'Output ColumnHeaders
         If options.ShowColumnHeaders Then
-            dgvCol = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+            dgvCol = visCols(0)
             For colIx = addToColIx + options.StartColumnIx To maxCol - 1
                 sheet.Columns(colIx).Width = dgvCol.Width * &H20
                 sheetCell = sheet.Cells(options.StartRowIx + addToRowIx, colIx)
@@ -81,13 +83,13 @@ Public Class PublishToExcelClass
                     .Style.Font.Color = dgvCol.HeaderCell.InheritedStyle.ForeColor
                     .SetBorders(MultipleBorders.Bottom Or MultipleBorders.Left Or MultipleBorders.Right Or MultipleBorders.Top, Color.LightGray, LineStyle.Thin)
                 End With
-                If dgvCol Is dgv.Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None) Then Exit For
-                dgvCol = dgv.Columns.GetNextColumn(dgvCol, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                If dgvCol Is visCols(visCols.Count - 1) Then Exit For
+                dgvCol = visCols(visCols.IndexOf(dgvCol) + 1)
             Next colIx
         End If
 
         'Output Cells
-        dgvCol = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+        dgvCol = visCols(0)
         For colIx = addToColIx + options.StartColumnIx To maxCol - 1
             sheet.Columns(colIx).Width = dgvCol.Width * &H20
             If options.ShowColumnHeaders Then
@@ -116,8 +118,8 @@ Public Class PublishToExcelClass
                     End With
                 End If
             Next
-            If dgvCol Is dgv.Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None) Then Exit For
-            dgvCol = dgv.Columns.GetNextColumn(dgvCol, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+            If dgvCol Is visCols(visCols.Count - 1) Then Exit For
+            dgvCol = visCols(visCols.IndexOf(dgvCol) + 1)
         Next colIx
 
     End Sub

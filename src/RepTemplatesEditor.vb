@@ -150,7 +150,6 @@ Partial Public Class RepTemplatesEditor
         ' attach Binding Source to Grid
         With Me.DataGridView1
             .AutoGenerateColumns = False
-            .DataSource = binding1
         End With
 
         ' populate data columns
@@ -181,6 +180,7 @@ Partial Public Class RepTemplatesEditor
             Me.LineStyle.DataPropertyName = .LineStyleColumn.ColumnName
             Me.StatusCode.DataPropertyName = .StatusCodeColumn.ColumnName
         End With
+        Me.DataGridView1.DataSource = binding1
 
         ' The row order must come only from binding1.Sort = "LineOrder". Insert, delete, swap and
         ' level changes use grid row indexes as positions in binding1, which holds only while the
@@ -948,8 +948,9 @@ Partial Public Class RepTemplatesEditor
                 newRowDV("LineFunction") = 3
             End If
             ' Committing the new row lets the LineOrder sort place it, so IndexOf below returns
-            ' its sorted position. FindNeighbouringLevel relies on that position.
-            Me.binding1.EndEdit()
+            ' its sorted position. FindNeighbouringLevel relies on that position. (Mono's grid
+            ' appends a row for the committed one, so the binding is reset to line up again.)
+            newRowDV.EndEdit() : Me.binding1.ResetBindings(False)
 
             ' then, final setup; retrieve the index of the just added row
             CurrRowIx = .IndexOf(newRowDV)

@@ -75,7 +75,6 @@ Public Class RepTemplatesSelector
             ' Only the designer's columns are shown; the ID, description and style columns are
             ' bound below so cell formatting can read them.
             .AutoGenerateColumns = False
-            .DataSource = Binding1
             ' Room for two text lines (ID and description) plus 6 pixels; a 13 pixel font gives
             ' 32.
             .RowTemplate.Height = (.Font.Height * 2) + 6
@@ -84,6 +83,7 @@ Public Class RepTemplatesSelector
         RepTempID.DataPropertyName = ServiceMasterData.dtRepTemplates.RepTemplateIDColumn.ColumnName
         RepTempDescr.DataPropertyName = ServiceMasterData.dtRepTemplates.DescriptionColumn.ColumnName
         RepTempStyle.DataPropertyName = ServiceMasterData.dtRepTemplates.RepStyleColumn.ColumnName
+        DataGridView1.DataSource = Binding1
 
     End Sub
 #End Region

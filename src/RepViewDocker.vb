@@ -28,11 +28,11 @@ Public Class RepViewDocker
   Public RepViewID As String
   Public UVC As UniViewControl
   Public WithEvents Tmr As New Timer
-  Public OldState As StateEnum = StateEnum.StateNull
   Public NeedsReset As Boolean = True
   Public NeedsRecalc As Boolean = False
 
   Dim b_State As StateEnum = StateEnum.StateNull
+  Dim b_OldState As StateEnum = StateEnum.StateNull
   Dim b_ZoomFactor As Double = 1
   Dim b_RefreshProgress As Integer = 0
 
@@ -57,6 +57,19 @@ Public Class RepViewDocker
       End If
       b_State = value
       OnStateChanged()
+    End Set
+  End Property
+
+  ''' <summary>
+  ''' The state to return to when edit mode ends. The params panel stores the current state on
+  ''' every change it sees, also while already in edit mode, so StateEdit itself is not kept.
+  ''' </summary>
+  Public Property OldState As StateEnum
+    Get
+      Return b_OldState
+    End Get
+    Set(value As StateEnum)
+      If value <> StateEnum.StateEdit Then b_OldState = value
     End Set
   End Property
 

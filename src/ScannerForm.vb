@@ -61,7 +61,6 @@ Public Class ScannerForm
         With DataGridView1
             ' Only the designer columns are shown, each bound through its DataPropertyName below.
             .AutoGenerateColumns = False
-            .DataSource = dtLiveScanModels
 
 
             ModelID.DataPropertyName = "ModelAutoID"
@@ -81,6 +80,7 @@ Public Class ScannerForm
             ErrorCode.Visible = False
 
             Status.DataPropertyName = "StatusDescription"
+            .DataSource = dtLiveScanModels
         End With
 
         With DataGridView2

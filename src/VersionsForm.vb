@@ -34,7 +34,6 @@ Public Class VersionsForm
             ' Only the designer columns are shown. Each one gets its data through the
             ' DataPropertyName set below.
             .AutoGenerateColumns = False
-            .DataSource = Me.binding1
         End With
 
         'bind grid
@@ -56,6 +55,7 @@ Public Class VersionsForm
             Me.UseProjectsYN.DataPropertyName = .UseProjectsYNColumn.ColumnName
             Me.EntityID.DataPropertyName = .EntityIDColumn.ColumnName
         End With
+        Me.DataGridView1.DataSource = Me.binding1
 
         'hide some columns from user
         Me.PeriodType.Visible = False
@@ -201,9 +201,9 @@ Public Class VersionsForm
                 ' Transactions are purged before the plan row is removed. If the purge fails, the
                 ' plan row is kept.
                 If LibTrans.PurgeLibTransactions(CStr(DeleteRow.Cells("PlanID").Value)) Then
-                    ' Removing a bound grid row deletes the underlying row in dtLibraryPlans
+                    ' Removing the bound item deletes the underlying row in dtLibraryPlans
                     ' before UpdateLibraryPlans runs.
-                    Me.DataGridView1.Rows.Remove(DeleteRow)
+                    Me.binding1.Remove(DeleteRow.DataBoundItem)
                     UpdateLibraryPlans()
                 Else
                     MsgBox("internal error deleting Library entries")
@@ -300,6 +300,7 @@ Public Class VersionsForm
 
     Private Sub DataGridView1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         'save any edits made
+        Me.binding1.EndEdit()
         UpdateLibraryPlans()
     End Sub
 

@@ -37,6 +37,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub MainWindowOpensTheLoadedProjectInReports()
+        TestProject.Create("Main")
+        Dim W As MainWindow = TestProject.ShowMainWindow()
+        Try
+            Assert.Equal(W.tsbtnReports.Name, W.ActiveToolStripItem)
+            Assert.True(RepViewerFormIsLoaded)
+            Assert.True(W.tsbtnMasterData.Enabled)
+        Finally
+            W.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UnhandledErrorReachesTheErrorLog()
         Dim Folder As String = TestProject.Create("Err")
         AppLog.Initialize()

@@ -21,6 +21,19 @@ Friend Module TestProject
         Return Folder
     End Function
 
+    ''' <summary>
+    ''' Shows the main window as the start does and waits until its first module is open.
+    ''' </summary>
+    Friend Function ShowMainWindow() As MainWindow
+        Dim W As MainWindow = My.Forms.MainWindow
+        W.Show()
+        Dim Until As Date = Date.Now.AddSeconds(10)
+        Do While W.ActiveToolStripItem Is Nothing AndAlso Date.Now < Until
+            Application.DoEvents()
+        Loop
+        Return W
+    End Function
+
 End Module
 
 ''' <summary>

@@ -1,0 +1,154 @@
+Imports GemBox.Spreadsheet
+
+''' <summary>Master data: accounts, cost centres and scenarios, stored through ServiceMasterData,
+''' imported from Excel and regenerated from the templates.</summary>
+Public Class MasterDataTests
+
+    Private Shared Function Ids(dt As DataTable, col As String) As String()
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(col))).OrderBy(Function(x) x).ToArray
+    End Function
+
+    <Fact>
+    Public Sub MasterDataRoundTripThroughServiceMasterData()
+        TestProject.Create("Master")
+        ServiceMasterData.dtAccounts.Rows.Add("4000", "F1", "Sales", "", "I", 0, "")
+        ServiceMasterData.dtAccounts.Rows.Add("5000", "F2", "Costs", "", "E", 0, "")
+        ServiceMasterData.dtCentres.Rows.Add("HQ", "", "Head office", "Ann", "Corp", 0, "")
+        ServiceMasterData.dtScenarios.Rows.Add("BASE", "Base case", 0, "")
+        ServiceMasterData.UpdateAccounts()
+        ServiceMasterData.UpdateCostCentres()
+        ServiceMasterData.UpdateScenarios()
+
+        ServiceMasterData.dtAccounts.FindByAccountID("4000").Description1 = "Sales EU"
+        ServiceMasterData.dtAccounts.FindByAccountID("5000").Delete()
+        ServiceMasterData.UpdateAccounts()
+
+        ' what a restart does: the tables are filled again from the project file
+        ServiceMasterData.ReLoadMasterData()
+        Assert.Equal({"4000"}, Ids(ServiceMasterData.dtAccounts, "AccountID"))
+        Assert.Equal("Sales EU", ServiceMasterData.dtAccounts.FindByAccountID("4000").Description1)
+        Assert.Equal("Ann", ServiceMasterData.dtCentres.FindByCentreID("HQ").Manager)
+        Assert.Equal({"BASE"}, Ids(ServiceMasterData.dtScenarios, "ScenarioID"))
+    End Sub
+
+    ''' <summary>Writes a one-sheet workbook as the user would bring it.</summary>
+    Private Shared Function MakeWorkbook(Folder As String, Header As String(), ParamArray Rows As String()()) As String
+        Dim Wbk As New ExcelFile
+        Dim Ws As ExcelWorksheet = Wbk.Worksheets.Add("Sheet1")
+        For c As Integer = 0 To Header.Length - 1
+            Ws.Cells(0, c).Value = Header(c)
+        Next
+        For r As Integer = 0 To Rows.Length - 1
+            For c As Integer = 0 To Rows(r).Length - 1
+                Ws.Cells(r + 1, c).Value = Rows(r)(c)
+            Next
+        Next
+        Dim FilePath As String = Path.Combine(Folder, "import.xlsx")
+        Wbk.SaveXlsx(FilePath)
+        Return FilePath
+    End Function
+
+    ''' <summary>The wizard's steps below its dialog: file, sheet, header row, preview.</summary>
+    Private Shared Function Prefetch(ModuleName As String, FilePath As String, Fields As String, Required As String, Headers As String) As ImportFromExcelEngine
+        Dim Wizard As New ImportFromExcelWizard
+        Wizard.ModuleName = ModuleName
+        Wizard.ImportEngine = New ImportFromExcelEngine(Wizard)
+        Wizard.Show()
+        Dim Engine As ImportFromExcelEngine = Wizard.ImportEngine
+        Engine.xlFilePath = FilePath
+        Assert.Equal({"Sheet1"}, Engine.GetSheetNames().Cast(Of String).ToArray)
+        Engine.SelSheetName = "Sheet1"
+        Engine.TableFields = Fields.Split("|"c)
+        Engine.TableFieldOblig = Required.Split("|"c)
+        Engine.TableHeaders = Headers.Split("|"c)
+        Engine.HdrRow = Engine.FindHeaderRow()
+        Return Engine
+    End Function
+
+    <Fact>
+    Public Sub ExcelImportStoresTheFileRowsOverTheSameIds()
+        Dim Folder As String = TestProject.Create("ImportScen")
+        ServiceMasterData.dtScenarios.Rows.Add("BASE", "Old text", 0, "")
+        ServiceMasterData.UpdateScenarios()
+
+        Dim FilePath As String = MakeWorkbook(Folder, {"Scenario ID", "Description"}, {"BASE", "Base case"}, {"HIGH", "Upside"})
+        Dim Engine As ImportFromExcelEngine = Prefetch("Scenarios", FilePath, My.Settings.ImportExportScenariosFieldNames,
+                                                       My.Settings.ImportExportScenariosFieldsRequired, My.Resources.ImportExportScenariosDefHeaders)
+        Assert.True(Engine.PrefetchTable())
+        Assert.True(Engine.PersistInDB())
+
+        Dim Stored As New ScenariosClass
+        Stored.Load()
+        Assert.Equal({"BASE", "HIGH"}, Ids(Stored.dtScenarios, "ScenarioID"))
+        Assert.Equal("Base case", CType(Stored.dtScenarios.Rows.Find("BASE"), MainStorageDataSet.ScenariosRow).Description)
+        Assert.True(ServiceGlobalVariables.ExecRqTrRecalcAll)
+        Engine.frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExcelImportRefusesEmptyOrRepeatedIdsAndWrongTypes()
+        Dim Folder As String = TestProject.Create("ImportBad")
+        Dim FilePath As String = MakeWorkbook(Folder, {"Account ID", "FSI", "Description 1", "Description 2", "Account type"},
+                                              {"4000", "F1", "Sales", "", "i"}, {"4000", "F1", "Again", "", "I"},
+                                              {"", "F2", "No id", "", "E"}, {"6000", "F3", "Odd", "", "Q"})
+        Dim Engine As ImportFromExcelEngine = Prefetch("Accounts", FilePath, My.Settings.ImportExportAccountsFieldNames,
+                                                       My.Settings.ImportExportAccountsFieldsRequired, My.Resources.ImportExportAccountsDefHeaders)
+        Assert.False(Engine.PrefetchTable())
+        Dim Issues As String() = Engine.frm.dgvIssues.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value & "")))).ToArray
+        Assert.Contains(Issues, Function(i) i.Contains("KeyNotUnique"))
+        Assert.Contains(Issues, Function(i) i.Contains("ReqValueNull"))
+        Assert.Contains(Issues, Function(i) i.Contains("AcctTypeNotValid"))
+        ' the lower-case type of the first row is taken as its capital
+        Assert.Equal("I", Engine.MasterDataHelper.Accounts.dtAccounts.FindByAccountID("4000").AccountType)
+
+        Assert.False(Engine.PersistInDB())
+        Dim Stored As New AccountsClass
+        Stored.Load()
+        Assert.Empty(Stored.dtAccounts.Rows)
+        Engine.frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingAccountsOffRebuildsThemFromTheTemplates()
+        TestProject.Create("AcctOff")
+        ServiceMasterData.dtAccounts.Rows.Add("9999", "F9", "Manual", "", "A", 0, "")
+        ServiceMasterData.UpdateAccounts()
+        ServiceMasterData.dtRepTemplates.Rows.Add("PL", "P&L", "T", 0, "")
+        ServiceMasterData.UpdateRepTemplates()
+        Dim Lines As New RepTemplateLinesClass
+        Dim Order As Short = 0
+        ' FSI lines and account lines give accounts; sums, text, empty FSIs and statistics do not
+        For Each L As Object() In {New Object() {"F10", "Sales", 0S, "I"}, New Object() {"F20", "Costs", 1S, "E"},
+                                   New Object() {"F10", "Sales again", 0S, "I"}, New Object() {"F30", "Total", 2S, "I"},
+                                   New Object() {"F40", "Note", 3S, "I"}, New Object() {"", "Blank", 0S, "I"},
+                                   New Object() {"F50", "Heads", 0S, "X"}}
+            Dim Row As MainStorageDataSet.RepTemplateLinesRow = Lines.dtRepTemplateLines.NewRepTemplateLinesRow
+            Row.RepTemplateID = "PL" : Row.FSI = CStr(L(0)) : Row.Description1 = CStr(L(1)) : Row.Description2 = ""
+            Row.LineFunction = CShort(L(2)) : Row.LineType = CStr(L(3)) : Row.LineOrder = Order : Row.Level = 0
+            Lines.dtRepTemplateLines.Rows.Add(Row)
+            Order += 1S
+        Next
+        Assert.True(Lines.UpdateRepTemplateLines())
+
+        My.Settings.p_UseStructureAccounts = True
+        ServiceGlobalVariables.ExecRqTrRecalcAll = False
+        Dim Form As New BaseStructureForm
+        Try
+            Form.Show()
+            Form.tsbtnUseModule.Checked = False
+            Assert.False(My.Settings.p_UseStructureAccounts)
+            Assert.True(Form.DataGridView1.ReadOnly)
+            Assert.True(ServiceGlobalVariables.ExecRqTrRecalcAll)
+        Finally
+            Form.Close()
+            My.Settings.p_UseStructureAccounts = True
+        End Try
+
+        Dim Stored As New AccountsClass
+        Stored.Load()
+        Assert.Equal({"F10", "F20"}, Ids(Stored.dtAccounts, "AccountID"))
+        Assert.Equal("Sales", Stored.dtAccounts.FindByAccountID("F10").Description1)
+        Assert.Equal("E", Stored.dtAccounts.FindByAccountID("F20").AccountType)
+    End Sub
+
+End Class

@@ -1,0 +1,110 @@
+''' <summary>
+''' Reports module: views made, computed and handled through RepViewerForm, its RepViewDocker tabs
+''' and their UniViewControl.
+''' </summary>
+Public Class ReportsTests
+
+    Private Shared ReadOnly Property Viewer As RepViewerForm
+        Get
+            Return Global.SolnoLix.My.MyProject.Forms.RepViewerForm
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The engine project (2014-2015, plan from 2015M01) with the actuals of 2014 computed, and a
+    ''' template "PL": Result (sum) = Revenue (FSI4000) - Costs (FSI5000), with the account line
+    ''' 5000 under Costs.
+    ''' </summary>
+    Private Shared Sub NewReportProject(ByVal Name As String)
+        EngineTests.NewEngineProject(Name)
+        My.Settings.p_UseStructureScenarios = False
+        EngineTests.AddActuals(2014.01D, "4000", True, 100D, 2014.02D, "4000", True, 150D,
+                               2014.02D, "5000", False, 60D, 2014.03D, "5000", False, 15D)
+        ExecRqTrRecalcAll = True
+        EngineTests.RunEngine()
+
+        Dim T As MainStorageDataSet.RepTemplatesRow = ServiceMasterData.dtRepTemplates.NewRepTemplatesRow
+        T.RepTemplateID = "PL" : T.Description = "Profit and loss" : T.RepStyle = "B" : T.StatusCode = 0
+        ServiceMasterData.dtRepTemplates.Rows.Add(T)
+        ServiceMasterData.UpdateRepTemplates()
+        ' FSI or account, name, level, parent (line number), type, subtract, function (0 FSI, 1 account, 2 sum)
+        Dim Def As Object()() = {New Object() {"", "Result", 0, 0, "I", False, 2},
+                                 New Object() {"FSI4000", "Revenue", 1, 1, "I", False, 0},
+                                 New Object() {"FSI5000", "Costs", 1, 1, "E", True, 0},
+                                 New Object() {"5000", "Account 5000", 2, 3, "E", False, 1}}
+        Dim Lines As New RepTemplateLinesClass
+        For i As Integer = 0 To Def.Length - 1
+            Dim R As MainStorageDataSet.RepTemplateLinesRow = Lines.dtRepTemplateLines.NewRepTemplateLinesRow
+            R.RepTemplateID = "PL" : R.FSI = CStr(Def(i)(0)) : R.UserLineID = CStr(i + 1) : R.Description1 = CStr(Def(i)(1))
+            R.Description2 = "" : R.Level = CByte(Def(i)(2)) : R.LineOrder = CShort(i + 1) : R.ParentLineID = 0
+            R.LineType = CStr(Def(i)(4)) : R.Subtract = CBool(Def(i)(5)) : R.Reverse = False : R.Hidden = False
+            R.ThrLow1 = 0 : R.ThrLow2 = 0 : R.ThrHigh1 = 0 : R.ThrHigh2 = 0 : R.ThrIsAmount = False
+            R.LineColour = 0 : R.LineStyle = 1 : R.StatusCode = 0 : R.LineFunction = CShort(Def(i)(6))
+            Lines.dtRepTemplateLines.Rows.Add(R)
+        Next
+        Assert.True(Lines.UpdateRepTemplateLines())
+        ' the parents by the IDs the database gave
+        Lines.LoadRepTemplateLines("PL")
+        Dim ByOrder = Lines.dtRepTemplateLines.OrderBy(Function(r) r.LineOrder).ToArray
+        For i As Integer = 0 To Def.Length - 1
+            If CInt(Def(i)(3)) > 0 Then ByOrder(i).ParentLineID = ByOrder(CInt(Def(i)(3)) - 1).LineAutoID
+        Next
+        Assert.True(Lines.UpdateRepTemplateLines())
+    End Sub
+
+    ''' <summary>Pumps the message loop until Done holds (or the time is up).</summary>
+    Private Shared Sub WaitFor(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Integer = 15)
+        Dim Limit As Date = Now.AddSeconds(Seconds)
+        Do Until Done() OrElse Now > Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Reports > New, then the type button, the template, the years, and Refresh view.</summary>
+    Private Shared Function NewView(ByVal TypeButton As ToolStripButton, Optional ByVal SetMore As Action(Of UniViewParamsPanelControl) = Nothing) As RepViewDocker
+        Viewer.RepViewerTopPanel.tsbtnNew.PerformClick()
+        Dim Docker As RepViewDocker = Viewer.ActiveViewDocker
+        Assert.NotNull(Docker)
+        WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateNew)
+        With Viewer.ParamsPanelCtrl
+            ' a click on the type list (PerformClick does not reach the strip's ItemClicked)
+            GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Invoke(.RepTypeDropDownToolStrip, {New ToolStripItemClickedEventArgs(TypeButton)})
+            .tscbRepTemp.ComboBox.SelectedValue = "PL"
+            .tscbFromYr.ComboBox.Text = "2014"
+            .tscbToYr.ComboBox.Text = "2014"
+            If SetMore IsNot Nothing Then SetMore(Viewer.ParamsPanelCtrl)
+        End With
+        Viewer.RefreshViewPanelCtrl.btnRefresh.PerformClick()
+        Console.WriteLine("DBG after refresh: " & Docker.State.ToString & " reset=" & Docker.NeedsReset & " tmr=" & Docker.Tmr.Enabled & " tab=" & (Docker.Tab IsNot Nothing) & " err=" & Viewer.ParamsPanelCtrl.Params.ErrorTxt & " valid=" & Viewer.ParamsPanelCtrl.Params.Valid & " type=" & Viewer.ParamsPanelCtrl.Params.RepViewType)
+        WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateOK OrElse Docker.State = RepViewDocker.StateEnum.StateError)
+        Console.WriteLine("DBG end: " & Docker.State.ToString & " reset=" & Docker.NeedsReset & " tmr=" & Docker.Tmr.Enabled & " uvcerr=" & Docker.UVC.ErrorTxt & " disposed=" & Docker.UVC.IsDisposed)
+        Assert.Equal(RepViewDocker.StateEnum.StateOK, Docker.State)
+        Return Docker
+    End Function
+
+    ''' <summary>The value of one column on the line of the given user line ID.</summary>
+    Private Shared Function LineValue(ByVal Docker As RepViewDocker, ByVal UserLineID As String, ByVal Column As String) As Decimal
+        Return CDec(Docker.UVC.dtSource.Select("UserLineID = '" & UserLineID & "'")(0)(Column))
+    End Function
+
+    <Fact>
+    Public Sub SimpleViewOfActualsComputesTheLineTotals()
+        NewReportProject("RepSimple")
+        Viewer.Show()
+        Try
+            Dim Docker As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnSimple)
+            ' Revenue 250, Costs 75 (and its account line), Result 250 - 75
+            Assert.Equal({250D, 75D, 75D, 175D}, {LineValue(Docker, "2", "2014"), LineValue(Docker, "3", "2014"),
+                                                 LineValue(Docker, "4", "2014"), LineValue(Docker, "1", "2014")})
+            Assert.Equal(150D, LineValue(Docker, "2", "2014M02"))
+            Assert.True(Docker.UVC.DataGridView1.Visible)
+            Assert.Equal(4, Docker.UVC.DataGridView1.Rows.Count)
+        Finally
+            Global.SolnoLix.My.MyProject.Forms.MainWindow.TrMan = New TransactionsManager
+            Viewer.Close()
+        End Try
+    End Sub
+
+End Class
