@@ -117,7 +117,7 @@ Public Class AddSheetsForm
     ''' </summary>
     Private Function SheetIsRegistered(ByVal DirName As String, ByVal ScanFile As String, ByVal ScanSheet As String, ByRef SheetUsed As Boolean) As Boolean
         'determines if this is a LiveScanModel record
-        If DirName.Trim("\"c) = My.Settings.AppDbFolder.Trim("\"c) Then DirName = "...\"
+        If DirName.Trim("\"c) = IO.Path.GetFullPath(My.Settings.AppDbFolder.Trim("\"c)) Then DirName = "...\"
         Dim r As MainStorageDataSet.LiveScanModelsRow = _
                 CType(ServiceMasterData.dtLiveScanModels.Rows.Find(New Object() {DirName, ScanFile, ScanSheet}), MainStorageDataSet.LiveScanModelsRow)
         If r Is Nothing Then
@@ -259,7 +259,7 @@ Public Class AddSheetsForm
                 Dim Folder As String = CStr(tn.Tag).Trim("\"c)
                 ' Must map the folder the same way as SheetIsRegistered, or sheets in the
                 ' application database folder would be registered twice.
-                If Folder = My.Settings.AppDbFolder.Trim("\"c) Then Folder = "...\"
+                If Folder = IO.Path.GetFullPath(My.Settings.AppDbFolder.Trim("\"c)) Then Folder = "...\"
                 Dim r As DataRow = ServiceMasterData.dtLiveScanModels.Rows.Find(New Object() {Folder, tn.Name, tnSh.Name})
                 ' A workbook added twice gives duplicate nodes. The second pass finds the row just
                 ' added, so no duplicate row is created.

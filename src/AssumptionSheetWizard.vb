@@ -1176,7 +1176,7 @@ Public Class AssumptionSheetWizard
     ''' </summary>
     Private Sub xlSyncRegistration(Folder As String, Wbk As String, Sheet As String, ForceSaveAndSync As Boolean)
         Folder = Folder.Trim("\"c)
-        If Folder = My.Settings.AppDbFolder.Trim("\"c) Then Folder = "...\"
+        If Folder = IO.Path.GetFullPath(My.Settings.AppDbFolder.Trim("\"c)) Then Folder = "...\"
         Dim r As DataRow = ServiceMasterData.dtLiveScanModels.Rows.Find(New Object() {Folder, Wbk, Sheet})
 
         If r Is Nothing Then

@@ -755,8 +755,8 @@ Public Class ImportExportEngine
 
                                     Case "System.Decimal"
                                         If DT.Columns.Item(CurField).ColumnName = "Amount" Then
-                                            ' Amount is written multiplied by CurrencyMultiple.
-                                            CurValue = Convert.ToString(DT(rline).Item(CurField) * .CurrencyMultiple)
+                                            ' Amount is written divided by CurrencyMultiple, as import multiplies it.
+                                            CurValue = Convert.ToString(DT(rline).Item(CurField) / .CurrencyMultiple)
                                         Else
                                             CurValue = DT(rline).Item(CurField).ToString()
                                         End If

@@ -108,7 +108,7 @@ Public Class ImportFromExcelWizard
          .Text = "" ' hide duplicate form title
 			.ControlBox = False
          Me.TableLayoutPanelHost.Controls.Add(HeadersSetupForm)
-         .Show() ' show inside the layout panel in parent
+         .Show(Me) ' show inside the layout panel in parent
 		End With
       ' Loads the field lists for the current module and layout into the hosted header form.
       Me.ReloadHeaders()                ' get headers into head form
@@ -202,6 +202,7 @@ Public Class ImportFromExcelWizard
                   Me.btnPreview.Enabled = True
                   Me.btnImport.Enabled = False
                End If
+               Me.dgvPreview.DataSource = Nothing : Me.dgvPreview.Columns.Clear() : Me.dgvPreview.DataSource = bindingSource1 ' Mono keeps the old columns
                Me.dgvPreview.Visible = True
                Me.btnClose.Enabled = True
             End If

@@ -172,6 +172,7 @@ Public Class QuickSearchPanelControl
         RepViewType.DataPropertyName = RepViewerCommon.dtFinRepViews.RepViewTypeColumn.ColumnName
         RepViewSaved.DataPropertyName = RepViewerCommon.dtFinRepViews.RepViewSavedColumn.ColumnName
         RepViewOpen.DataPropertyName = RepViewerCommon.dtFinRepViews.RepViewOpenColumn.ColumnName
+        DataGridView1.DataSource = Nothing : DataGridView1.DataSource = Binding1 ' Mono's grid keeps the columns it found when DataSource was set
         EventLock = False
     End Sub
 
@@ -249,7 +250,7 @@ Public Class QuickSearchPanelControl
                                              ByVal e As DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
         Dim DataRow As DataGridViewRow = DataGridView1.Rows(e.RowIndex)
         Dim ColIx As Integer = e.ColumnIndex
-        Dim FontColor As Color
+        Dim FontColor As Color = e.CellStyle.ForeColor
 
         If ColIx = RepViewIcon.Index Then
             ' Type codes map to the icons coloured in Load from the matching parameter panel

@@ -692,6 +692,7 @@ Public Class TransactionsForm
             Case 3 : AddPeriodCols(True, False) : AddPeriodCols(False, True)
             Case 4 : AddPeriodCols(True, True)
         End Select
+        DataGridView1.DataSource = Nothing : DataGridView1.DataSource = dtL ' Mono's grid keeps the columns it found when DataSource was set
     End Sub
 
     Private Sub AddPeriodCols(ByVal AddPeriods As Boolean, ByVal AddTotals As Boolean)

@@ -344,6 +344,7 @@ Partial Public Class UniViewControl
             dtSource = CType(e.Result, DataTable)
             bindingSource1.DataSource = dtSource
             bindingSource1.ResetBindings(True)
+            DataGridView1.DataSource = Nothing : DataGridView1.DataSource = bindingSource1 ' Mono's grid keeps the columns it found when DataSource was set
             ' The cell saved in CreateReport is restored only if it still exists and its row is
             ' visible. Making a hidden row's cell current throws.
             If DataGridView1.Rows.Count > CurCellRowIx And

@@ -94,7 +94,7 @@ Public Class MasterDataTests
         Dim Engine As ImportFromExcelEngine = Prefetch("Accounts", FilePath, My.Settings.ImportExportAccountsFieldNames,
                                                        My.Settings.ImportExportAccountsFieldsRequired, My.Resources.ImportExportAccountsDefHeaders)
         Assert.False(Engine.PrefetchTable())
-        Dim Issues As String() = Engine.frm.dgvIssues.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value & "")))).ToArray
+        Dim Issues As String() = Engine.frm.dgvIssues.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) TryCast(c.Value, String)))).ToArray
         Assert.Contains(Issues, Function(i) i.Contains("KeyNotUnique"))
         Assert.Contains(Issues, Function(i) i.Contains("ReqValueNull"))
         Assert.Contains(Issues, Function(i) i.Contains("AcctTypeNotValid"))

@@ -74,6 +74,7 @@ Public Class ReportsTests
             .tscbRepTemp.ComboBox.SelectedValue = "PL"
             .tscbFromYr.ComboBox.Text = "2014"
             .tscbToYr.ComboBox.Text = "2014"
+            .tscbColumns.ComboBox.SelectedIndex = CommonViewEnums.ColSetupEnum.Horizontal_CombBudgetsActuals
             If SetMore IsNot Nothing Then SetMore(Viewer.ParamsPanelCtrl)
         End With
         Viewer.RefreshViewPanelCtrl.btnRefresh.PerformClick()
@@ -84,9 +85,12 @@ Public Class ReportsTests
         Return Docker
     End Function
 
-    ''' <summary>The value of one column on the line of the given user line ID.</summary>
+    ''' <summary>The value the grid shows in one column on the line of the given user line ID.</summary>
     Private Shared Function LineValue(ByVal Docker As RepViewDocker, ByVal UserLineID As String, ByVal Column As String) As Decimal
-        Return CDec(Docker.UVC.dtSource.Select("UserLineID = '" & UserLineID & "'")(0)(Column))
+        With Docker.UVC.DataGridView1
+            Dim Row As DataGridViewRow = .Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("UserLineID").Value) = UserLineID)
+            Return CDec(Row.Cells(Column).Value)
+        End With
     End Function
 
     <Fact>

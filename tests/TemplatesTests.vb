@@ -89,15 +89,15 @@ Public Class TemplatesTests
         Ed.DataGridView1("FSI", 0).Value = "A1"
         Ed.DataGridView1("FSI", 1).Value = "A2"
 
-        NewTemplate("BS2", "Balance copy", True)
-        Assert.Equal("BS2", Ed.tbRepTemplateID.Text)
-        Assert.Equal("A", CType(ServiceMasterData.dtRepTemplates.Rows.Find("BS2"), MainStorageDataSet.RepTemplatesRow).RepStyle)
+        NewTemplate("AB", "Balance copy", True)
+        Assert.Equal("AB", Ed.tbRepTemplateID.Text)
+        Assert.Equal("A", CType(ServiceMasterData.dtRepTemplates.Rows.Find("AB"), MainStorageDataSet.RepTemplatesRow).RepStyle)
         Ed.RemoveRepLines()
         Assert.Equal("BS", Ed.tbRepTemplateID.Text)
         Ed.Close()
 
-        Assert.Null(CType(ServiceMasterData.dtRepTemplates.Rows.Find("BS2"), MainStorageDataSet.RepTemplatesRow))
-        Assert.Empty(StoredLines("BS2"))
+        Assert.Null(CType(ServiceMasterData.dtRepTemplates.Rows.Find("AB"), MainStorageDataSet.RepTemplatesRow))
+        Assert.Empty(StoredLines("AB"))
         Assert.Equal({"A1||0|0|-1", "A2||0|1|-1"}, StoredLines("BS"))
 
         ' a copy made before the delete stands on its own lines

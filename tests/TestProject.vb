@@ -7,6 +7,7 @@ Friend Module TestProject
     Friend Function Create(Optional ByVal Name As String = "Test") As String
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "SolnoLixTest" & Guid.NewGuid.ToString("N").Substring(0, 8))
         Directory.CreateDirectory(Folder)
+        My.Settings.Reset()
         Assert.True(DatabaseManager.NewEntityDb(Folder, Name))
         With My.Settings
             .AppLicKey = LicEvaluator.AppLicFreeKey

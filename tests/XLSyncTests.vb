@@ -74,4 +74,33 @@ Public Class XLSyncTests
         Assert.Equal({250D, 250D, 250D, 250D}, ScannerAmounts(Model.ModelAutoID))
     End Sub
 
+    ''' <summary>Runs the message loop until the condition holds or the time is up.</summary>
+    Private Shared Function WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 8) As Boolean
+        Dim Until As Date = Date.Now.AddSeconds(Seconds)
+        Do Until Condition() OrElse Date.Now > Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return Condition()
+    End Function
+
+    <Fact>
+    Public Sub PreviewShowsTheCellsOfTheSelectedSheet()
+        Dim Folder As String = TestProject.Create("XLPreview")
+        AddAccounts()
+        WriteSheet(Path.Combine(Folder, "plan.xlsx"), 120, 80)
+        Register("...\", "plan.xlsx")
+        Dim F As ScannerForm = My.Forms.ScannerForm
+        F.Show()
+        Try
+            Assert.True(WaitFor(Function() F.DataGridView2.Rows.Count = 2))
+            Dim Hdr() As String = My.Settings.p_OptionsScannerWbkHeadersCustom.Split(";"c)
+            Dim Shown As List(Of String) = F.DataGridView2.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToList
+            Assert.Equal({Hdr(0), Hdr(3), ToPerStr(CInt(My.Settings.p_PeriodYearStart), CByte(1)), ToPerStr(CInt(My.Settings.p_PeriodYearStart), CByte(2))}, Shown)
+            Assert.Equal(120D, CDec(F.DataGridView2(2, 0).Value))
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
 End Class
