@@ -568,6 +568,8 @@ Public Class ImportExportEngine
                             If Not ValidateItemStr(InsValue, rline, i) Then
                                 GoodOrBad = False
                             End If
+                            ' An empty value of a non-text field, as export writes a null one, stays null.
+                            If InsValue = "" And DT.Columns.Item(.TableFields(i)).DataType IsNot GetType(String) Then Continue For
                             Select Case DT.Columns.Item(.TableFields(i)).DataType.ToString
                                 Case "System.String"
                                     curRow.Item(.TableFields(i)) = InsValue

@@ -108,7 +108,7 @@ Module PublishAnyTableToExcel
                     a.Value = c.HeaderText
                     If c.HeaderCell.ToolTipText <> "" Then a.Comment.Text = c.HeaderCell.ToolTipText
                     ColName = c.DataPropertyName
-                    ColType = c.ValueType
+                    ColType = If(c.ValueType, If(dgvSource(c.Name, 0).Value, "").GetType) ' Mono leaves bound columns untyped
                     If ColType.Name = "Decimal" Then a.Style.HorizontalAlignment = HorizontalAlignmentStyle.Right
                     a.Style.FillPattern.SetSolid(dgvSource.ColumnHeadersDefaultCellStyle.BackColor)
                     a.Style.Font.Weight = ExcelFont.BoldWeight

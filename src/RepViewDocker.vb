@@ -69,7 +69,7 @@ Public Class RepViewDocker
       Return b_OldState
     End Get
     Set(value As StateEnum)
-      If value <> StateEnum.StateEdit Then b_OldState = value
+      b_OldState = value
     End Set
   End Property
 

@@ -126,6 +126,8 @@ Public Class ScannerForm
     Private Sub bindingSource1_DataSourceChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bindingSource1.DataSourceChanged
 
         Dim PreviewGrid As DataGridView = DataGridView2
+        ' Mono's grid keeps its old columns when the binding source gets another table: bind again.
+        PreviewGrid.DataSource = Nothing : PreviewGrid.DataSource = bindingSource1
 
         Dim ColInt As Int32
         Dim ColCount As Int32 = PreviewGrid.Columns.Count
@@ -384,7 +386,8 @@ Public Class ScannerForm
         With DataGridView1
             If .SelectedRows.Count > 0 Then
                 Dim SelectedIndex As Int32 = .SelectedRows(0).Index
-                .Rows.Remove(.SelectedRows(0))
+                ' The bound row itself is deleted: Mono's Rows.Remove leaves the table row in place.
+                CType(.SelectedRows(0).DataBoundItem, DataRowView).Delete()
                 ' After the last row is removed, the new last row is selected. The > 0 test covers
                 ' a grid left empty.
                 If SelectedIndex = .Rows.Count And SelectedIndex > 0 Then

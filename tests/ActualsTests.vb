@@ -34,4 +34,142 @@ Public Class ActualsTests
         My.Settings.p_UseModuleActuals = True
     End Sub
 
+    ' ---- Import from Excel (ImportFromExcelWizard("Actuals") with ImportFromExcelEngine and ImportFromXlsActualsClass)
+
+    ''' <summary>Writes one sheet: rows of cells from row 0, Nothing leaves a cell empty.</summary>
+    Private Shared Function Workbook(ByVal Name As String, ByVal ParamArray Rows As Object()()) As String
+        Dim f As New GemBox.Spreadsheet.ExcelFile
+        Dim ws As GemBox.Spreadsheet.ExcelWorksheet = f.Worksheets.Add("Data")
+        For r As Integer = 0 To Rows.Length - 1
+            For c As Integer = 0 To Rows(r).Length - 1
+                If Rows(r)(c) IsNot Nothing Then ws.Cells(r, c).Value = Rows(r)(c)
+            Next
+        Next
+        Dim FilePath As String = Path.Combine(My.Settings.AppDbFolder, Name)
+        If Name.EndsWith(".xls") Then f.SaveXls(FilePath) Else f.SaveXlsx(FilePath)
+        Return FilePath
+    End Function
+
+    ''' <summary>
+    ''' Opens the wizard as Actuals > Import from Excel does and, while it runs, picks each file
+    ''' (Steps: path, layout index, period or Nothing) as the user does, previews and, when Import,
+    ''' imports. Returns the issues (ID@cell) after each preview and, in Headers, the preview
+    ''' grid's headers after the last one.
+    ''' </summary>
+    Private Shared Function RunWizard(ByVal Import As Boolean, ByRef Headers As String, ByVal ParamArray Steps As Object()) As List(Of String)
+        Dim Issues As New List(Of String)
+        Dim Hdrs As String = ""
+        AnswerDialog(Of ImportFromExcelWizard)(DialogResult.Cancel,
+            Sub(w)
+                For i As Integer = 0 To Steps.Length - 1 Step 3
+                    w.ComboBoxLayout.SelectedIndex = CInt(Steps(i + 1))
+                    If Steps(i + 2) IsNot Nothing Then w.NumericUpDownMQ.Value = CDec(Steps(i + 2))
+                    w.tbFilePath.Text = CStr(Steps(i))
+                    w.ImportEngine.xlFilePath = CStr(Steps(i))
+                    GetType(ImportFromExcelWizard).GetMethod("GetSheetNames", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, Nothing)
+                    w.btnPreview.PerformClick()
+                    Issues.Add(String.Join("|", From r As DataGridViewRow In w.dgvIssues.Rows Select CStr(r.Cells(1).Value) & "@" & CStr(r.Cells(2).Value)))
+                    If Import Then
+                        Assert.True(w.btnImport.Enabled)
+                        w.btnImport.PerformClick()
+                    End If
+                Next
+                Hdrs = String.Join(",", From c As DataGridViewColumn In w.dgvPreview.Columns Skip 1 Select c.HeaderText)
+            End Sub)
+        Assert.True(New ImportFromExcelWizard().ShowDialog("Actuals"))
+        Headers = Hdrs
+        Return Issues
+    End Function
+
+    Private Shared Function StoredHFI() As String()
+        Dim HFI As New HFIClass
+        HFI.LoadHFI()
+        Return (From r As MainStorageDataSet.HFIRow In HFI.dtHFI.Rows
+                Select String.Format(Globalization.CultureInfo.InvariantCulture, "{0:0.00} {1} {2} {3} {4:0.##}", r.PeriodDec, r.AccountID, r.CentreID, If(r.CreditYN, "Cr", "Dt"), r.Amount)).OrderBy(Function(x) x).ToArray
+    End Function
+
+    Private Shared ReadOnly Expected As String() = {"2014.01 4000 CC1 Cr 100", "2014.01 5000 CC1 Dt 60", "2014.02 4000 CC1 Cr 110", "2014.02 5000 CC1 Dt 65"}
+
+    <Fact>
+    Public Sub FlatSheetImportsIntoHFIFromItsHeaderRow()
+        EngineTests.NewEngineProject("ImportFlat")
+        Dim Xlsx As String = Workbook("flat.xlsx",
+            {"Actuals"}, {}, {"Period", "Account ID", "Centre ID", "Project ID", "Credit", "Amount"},
+            {"2014M01", "4000", "CC1", Nothing, "C", 100.0}, {"2014M02", "4000", "CC1", Nothing, "C", 110.0},
+            {"2014M01", "5000", "CC1", Nothing, "D", 60.0}, {"2014M02", "5000", "CC1", Nothing, "D", 65.0})
+        Dim Hdrs As String = ""
+        Dim Issues As List(Of String) = RunWizard(True, Hdrs, Xlsx, 0, Nothing)
+        Assert.Equal({"Ready@"}, Issues)
+        Assert.Equal(Expected, StoredHFI())
+        Assert.True(ExecRqTrActuals)
+    End Sub
+
+    <Fact>
+    Public Sub BadNumberAndUnknownAccountAreListedNotImported()
+        EngineTests.NewEngineProject("ImportBad")
+        Dim Xls As String = Workbook("bad.xls",
+            {"Period", "Account ID", "Centre ID", "Project ID", "Credit", "Amount"},
+            {"2014M01", "4000", "CC1", Nothing, "C", 100.0},
+            {"2014M02", "4000", "CC1", Nothing, "C", "abc"},
+            {"2014M03", "9999", "CC1", Nothing, "C", 120.0})
+        Dim Hdrs As String = ""
+        Dim Issues As List(Of String) = RunWizard(False, Hdrs, Xls, 0, Nothing)
+        ' the text amount is read as 0 with a warning; the unknown account is an error that blocks the import
+        Assert.StartsWith("NumberExpected@F3|AcctNotValid@B4", Issues(0))
+        Assert.Empty(StoredHFI())
+    End Sub
+
+    <Fact>
+    Public Sub PeriodsAndCentresAsColumnsImportTheSameValues()
+        EngineTests.NewEngineProject("ImportCols")
+        Dim Xls As String = Workbook("periods.xls",
+            {"Account ID", "Centre ID", "Credit", "2014M01", "2014M02"},
+            {"4000", "CC1", "C", 100.0, 110.0}, {"5000", "CC1", "D", 60.0, 65.0})
+        Dim Xlsx As String = Workbook("centres.xlsx",
+            {"Account ID", "Credit", "CC1"}, {"4000", "C", 110.0}, {"5000", "D", 65.0})
+        Dim Hdrs As String = ""
+        ' the centres sheet holds the chosen period (2) only; it overwrites the same values
+        Dim Issues As List(Of String) = RunWizard(True, Hdrs, Xls, 1, Nothing, Xlsx, 2, 2D)
+        Assert.Equal({"Ready@", "Ready@"}, Issues)
+        Assert.Equal(Expected, StoredHFI())
+        ' the preview grid shows the columns of the last sheet, not those of the first
+        Assert.Equal("[A] Account ID,[B] Credit,[C] CC1", Hdrs)
+    End Sub
+
+    ' ---- Publish to Excel (PublishAnyTableToExcel)
+
+    <Fact>
+    Public Sub PublishedWorkbookHoldsTheGrid()
+        TestProject.Create("Publish")
+        ' a grid as ActualsForm builds it: named columns bound to a table through DataPropertyName
+        Dim dt As New DataTable
+        dt.Columns.Add("ActID", GetType(String))
+        dt.Columns.Add("2014M01", GetType(Decimal))
+        dt.Rows.Add("4000", 1234D)
+        dt.Rows.Add("5000", 56D)
+        Dim f As New Form
+        Dim g As New DataGridView
+        f.Controls.Add(g)
+        For Each c As DataColumn In dt.Columns
+            g.Columns.Add(c.ColumnName, If(c.ColumnName = "ActID", "Account", c.ColumnName))
+            g.Columns(c.ColumnName).DataPropertyName = c.ColumnName
+        Next
+        g.AllowUserToAddRows = False
+        g.DataSource = dt
+        f.Show()
+        Application.DoEvents()
+        PublishAnyTableToExcel.PublishToExcel("Actuals", g, "Actuals-By period")
+        f.Close()
+
+        Dim Folder As String = Path.Combine(My.Settings.AppDbFolder, My.Settings.SettingsPublishToExcelCustomSubFolder)
+        Dim Written As String = Directory.GetFiles(Folder, "Actuals*.*").Single
+        Dim wb As New GemBox.Spreadsheet.ExcelFile
+        If Written.EndsWith(".xls") Then wb.LoadXls(Written) Else wb.LoadXlsx(Written, GemBox.Spreadsheet.XlsxOptions.PreserveMakeCopy)
+        Dim ws As GemBox.Spreadsheet.ExcelWorksheet = wb.Worksheets("Actuals")
+        Assert.Equal("Actuals-By period", CStr(ws.Cells(1, 1).Value))
+        Assert.Equal({"Account", "2014M01"}, {CStr(ws.Cells(3, 1).Value), CStr(ws.Cells(3, 2).Value)})
+        Assert.Equal({"4000", "5000"}, {CStr(ws.Cells(4, 1).Value), CStr(ws.Cells(5, 1).Value)})
+        Assert.Equal({1234.0, 56.0}, {CDbl(ws.Cells(4, 2).Value), CDbl(ws.Cells(5, 2).Value)})
+    End Sub
+
 End Class

@@ -90,7 +90,7 @@ Public Class MasterDataTests
         Dim Folder As String = TestProject.Create("ImportBad")
         Dim FilePath As String = MakeWorkbook(Folder, {"Account ID", "FSI", "Description 1", "Description 2", "Account type"},
                                               {"4000", "F1", "Sales", "", "i"}, {"4000", "F1", "Again", "", "I"},
-                                              {"", "F2", "No id", "", "E"}, {"6000", "F3", "Odd", "", "Q"})
+                                              {"6000", "F3", "Odd", "", "Q"}, {"", "F2", "No id", "", "E"})
         Dim Engine As ImportFromExcelEngine = Prefetch("Accounts", FilePath, My.Settings.ImportExportAccountsFieldNames,
                                                        My.Settings.ImportExportAccountsFieldsRequired, My.Resources.ImportExportAccountsDefHeaders)
         Assert.False(Engine.PrefetchTable())

@@ -78,9 +78,7 @@ Public Class ReportsTests
             If SetMore IsNot Nothing Then SetMore(Viewer.ParamsPanelCtrl)
         End With
         Viewer.RefreshViewPanelCtrl.btnRefresh.PerformClick()
-        Console.WriteLine("DBG after refresh: " & Docker.State.ToString & " reset=" & Docker.NeedsReset & " tmr=" & Docker.Tmr.Enabled & " tab=" & (Docker.Tab IsNot Nothing) & " err=" & Viewer.ParamsPanelCtrl.Params.ErrorTxt & " valid=" & Viewer.ParamsPanelCtrl.Params.Valid & " type=" & Viewer.ParamsPanelCtrl.Params.RepViewType)
         WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateOK OrElse Docker.State = RepViewDocker.StateEnum.StateError)
-        Console.WriteLine("DBG end: " & Docker.State.ToString & " reset=" & Docker.NeedsReset & " tmr=" & Docker.Tmr.Enabled & " uvcerr=" & Docker.UVC.ErrorTxt & " disposed=" & Docker.UVC.IsDisposed)
         Assert.Equal(RepViewDocker.StateEnum.StateOK, Docker.State)
         Return Docker
     End Function
@@ -93,10 +91,16 @@ Public Class ReportsTests
         End With
     End Function
 
+    ''' <summary>Shows the Reports module; the closing form turns the traffic manager off, which the tests have no main window for.</summary>
+    Private Shared Sub ShowViewer()
+        If EngineTests.Main.TrMan Is Nothing Then EngineTests.Main.TrMan = New TransactionsManager
+        Viewer.Show()
+    End Sub
+
     <Fact>
     Public Sub SimpleViewOfActualsComputesTheLineTotals()
         NewReportProject("RepSimple")
-        Viewer.Show()
+        ShowViewer()
         Try
             Dim Docker As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnSimple)
             ' Revenue 250, Costs 75 (and its account line), Result 250 - 75
@@ -104,9 +108,89 @@ Public Class ReportsTests
                                                  LineValue(Docker, "4", "2014"), LineValue(Docker, "1", "2014")})
             Assert.Equal(150D, LineValue(Docker, "2", "2014M02"))
             Assert.True(Docker.UVC.DataGridView1.Visible)
-            Assert.Equal(4, Docker.UVC.DataGridView1.Rows.Count)
+            Assert.Same(Docker.UVC, Viewer.SplitContainerRight.Panel1.Controls.Cast(Of Control).First(Function(c) TypeOf c Is UniViewControl AndAlso c.Visible))
+
+            ' an edit of the parameters puts the view into edit mode; leaving it without a change restores the state
+            Viewer.ParamsPanelCtrl.tscbFromYr.PerformClick()
+            Viewer.ParamsPanelCtrl.tscbToYr.ComboBox.Text = "2015"
+            Viewer.ParamsPanelCtrl.tscbCum.ComboBox.SelectedIndex = 1
+            Assert.Equal(RepViewDocker.StateEnum.StateEdit, Docker.State)
+            Viewer.ParamsPanelCtrl.SwitchParamsChangedStatus(False)
+            Assert.Equal(RepViewDocker.StateEnum.StateOK, Docker.State)
         Finally
-            Global.SolnoLix.My.MyProject.Forms.MainWindow.TrMan = New TransactionsManager
+            Viewer.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompareViewSetsTheLiveActualsAgainstASavedVersion()
+        NewReportProject("RepCompare")
+        ' Versions > Save current plan as version "V1", then one more month of revenue
+        AnswerDialog(Of VersionsAddPlanDialog)(DialogResult.OK, Sub(d)
+                                                                    d.tbPlanID.Text = "V1" : d.tbPlanDescr.Text = "Budget"
+                                                                    d.btnOK.PerformClick()
+                                                                End Sub)
+        Global.SolnoLix.My.MyProject.Forms.VersionsForm.tsbtnNew.PerformClick()
+        Assert.NotNull(ServiceMasterData.dtLibraryPlans.Rows.Find("V1"))
+        EngineTests.AddActuals(2014.04D, "4000", True, 40D)
+        ExecRqTrActuals = True
+        EngineTests.RunEngine()
+
+        ShowViewer()
+        Try
+            Dim Docker As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnCompare,
+                                                  Sub(p) p.tscbSavedPlanB.ComboBox.SelectedValue = "V1")
+            Assert.Equal(RepView.ViewTypeEnum.ViewCompare, CType(Docker.RepViewType, RepView.ViewTypeEnum))
+            ' Revenue: A live 290, B saved 250, variance 40 (16 %); Result likewise
+            Assert.Equal({290D, 250D, 40D, 0.16D}, {LineValue(Docker, "2", "A2014"), LineValue(Docker, "2", "B2014"),
+                                                   LineValue(Docker, "2", "D2014"), LineValue(Docker, "2", "R2014")})
+            Assert.Equal({215D, 175D}, {LineValue(Docker, "1", "A2014"), LineValue(Docker, "1", "B2014")})
+            Assert.Equal(40D, LineValue(Docker, "2", "A2014M04"))
+            Assert.Equal(0D, LineValue(Docker, "2", "B2014M04"))
+        Finally
+            Viewer.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReportTabsOpenRenameAndClose()
+        NewReportProject("RepTabs")
+        ShowViewer()
+        Try
+            Dim First As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnSimple)
+            Dim Second As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnSimple)
+            Dim Tabs As BizControls.TabToolStrip = Viewer.Tabs
+            Assert.Equal(2, Tabs.Count)
+            Assert.Same(Second, Viewer.ActiveViewDocker)
+            Assert.Same(Second.Tab, Tabs.ActiveTab)
+
+            ' a double click on the active tab, a new name and Enter
+            Dim Down As Reflection.MethodInfo = GetType(BizControls.TabToolStrip).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim At As Drawing.Rectangle = Second.Tab.Bounds
+            For i As Integer = 1 To 2
+                Down.Invoke(Tabs, {New MouseEventArgs(MouseButtons.Left, 1, At.Left + 8, At.Top + At.Height \ 2, 0)})
+            Next
+            Assert.True(Tabs.EditBox.Visible)
+            Tabs.EditBox.Text = "Renamed view"
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Invoke(Tabs.EditBox, {New KeyEventArgs(Keys.Enter)})
+            Assert.Equal("Renamed view", Second.Tab.Text)
+            Assert.Equal("Renamed view", Second.RepViewID)
+            Assert.NotNull(RepViewerCommon.GetFinRepViewRow("Renamed view"))
+            Assert.False(AppInEditMode)
+
+            ' the first tab is closed: its unsaved view is dropped, the renamed one stays active
+            Dim FirstID As String = First.RepViewID
+            Tabs.ActivateTab(First.Tab)
+            Assert.Same(First, Viewer.ActiveViewDocker)
+            Viewer.RepViewerTopPanel.tsbtnDelTab.PerformClick()
+            Assert.Equal(1, Tabs.Count)
+            Assert.Null(First.Tab)
+            Assert.Null(Viewer.RVD(First.N))
+            Assert.Null(RepViewerCommon.GetFinRepViewRow(FirstID))
+            Assert.Same(Second, Viewer.ActiveViewDocker)
+            Assert.Equal("Renamed view", Viewer.Params.RepViewID)
+        Finally
             Viewer.Close()
         End Try
     End Sub

@@ -97,10 +97,110 @@ Public Class XLSyncTests
             Dim Hdr() As String = My.Settings.p_OptionsScannerWbkHeadersCustom.Split(";"c)
             Dim Shown As List(Of String) = F.DataGridView2.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToList
             Assert.Equal({Hdr(0), Hdr(3), ToPerStr(CInt(My.Settings.p_PeriodYearStart), CByte(1)), ToPerStr(CInt(My.Settings.p_PeriodYearStart), CByte(2))}, Shown)
-            Assert.Equal(120D, CDec(F.DataGridView2(2, 0).Value))
+            ' the first period column follows the header columns
+            Assert.Equal(120D, CDec(F.DataGridView2(My.Settings.OptionsScannerWbkHeaderIDs.Split(";"c).Length, 0).Value))
         Finally
             F.Close()
         End Try
+    End Sub
+
+    Private Shared Function Model(ByVal Wbk As String) As MainStorageDataSet.LiveScanModelsRow
+        Return CType(ServiceMasterData.dtLiveScanModels.Rows.Find(New Object() {"...\", Wbk, "Assumptions"}), MainStorageDataSet.LiveScanModelsRow)
+    End Function
+
+    Private Shared Function MainForm() As MainWindow
+        Return Global.SolnoLix.My.MyProject.Forms.MainWindow
+    End Function
+
+    <Fact>
+    Public Sub BrokenSheetsShowTheirStatusCodeAndAnIntegrityEntry()
+        Dim Folder As String = TestProject.Create("XLStatus")
+        AddAccounts()
+        WriteSheet(Path.Combine(Folder, "gone.xlsx"), 100, 100)
+        WriteSheet(Path.Combine(Folder, "notag.xlsx"), 100, 100, False)
+        WriteSheet(Path.Combine(Folder, "unbalanced.xlsx"), 100, 90)
+        For Each Wbk As String In {"gone.xlsx", "notag.xlsx", "unbalanced.xlsx"} : Register("...\", Wbk) : Next
+        Dim Gone As MainStorageDataSet.LiveScanModelsRow = Model("gone.xlsx"), NoTag As MainStorageDataSet.LiveScanModelsRow = Model("notag.xlsx"), Unbalanced As MainStorageDataSet.LiveScanModelsRow = Model("unbalanced.xlsx")
+        ' the list has seen the file before it goes
+        Gone.Available = True
+        File.Delete(Path.Combine(Folder, "gone.xlsx"))
+        Scan()
+        Assert.Equal({1, 3, 8}, {CInt(Gone.StatusCode), CInt(NoTag.StatusCode), CInt(Unbalanced.StatusCode)})
+        ' an unbalanced sheet still gives its entries
+        Assert.Equal(4, ScannerAmounts(Unbalanced.ModelAutoID).Length)
+
+        MainForm.IntegrityCtrl = New IntegrityControl
+        Dim Engine As New IntegrityEngine
+        Engine.TestXlSyncModule()
+        Dim Grid As DataGridView = MainForm.IntegrityCtrl.dgvIntegrity
+        Dim Lines As List(Of String) = Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(MainForm.IntegrityCtrl.DescriptionCol.Name).Value)).ToList
+        Assert.Equal(3, Lines.Count)
+        Assert.Contains("gone.xlsx", Lines(0))
+        Assert.Contains("notag.xlsx", Lines(1))
+        Assert.Contains("unbalanced.xlsx", Lines(2))
+        ServiceMasterData.dtLiveScanModels.Rows.Clear()
+    End Sub
+
+    <Fact>
+    Public Sub FreeEditionRegistersAtMostEightSheets()
+        Dim Folder As String = TestProject.Create("XLCap")
+        Assert.True(LicEvaluator.LicEvaluated())   ' the start's licence check: FREE edition
+        For i As Integer = 1 To 9 : WriteSheet(Path.Combine(Folder, "plan" & i & ".xlsx"), i, i) : Next
+        ' start: every tagged workbook of the project folder is registered, up to the cap
+        AppFrame.AppStart()
+        Assert.Equal(8, ServiceMasterData.dtLiveScanModels.Rows.Count)
+        Assert.True(ServiceMasterData.dtLiveScanModels.Rows.Cast(Of MainStorageDataSet.LiveScanModelsRow).All(Function(r) r.Folder = "...\"))
+
+        ' a ninth sheet is refused with the limit message
+        Dim F As ScannerForm = My.Forms.ScannerForm
+        F.Show()
+        Dim Tmr As Timer = Nothing
+        Dim Texts As List(Of String) = ExcelTests.AnswerMessageBoxes(Tmr)
+        Try
+            F.tsbtnAddSheets.PerformClick()
+            F.tsbtnNewSheet.PerformClick()
+        Finally
+            Tmr.Stop()
+            F.Close()
+        End Try
+        Assert.Equal({My.Resources.XlSyncFreeLimitReached, My.Resources.XlSyncFreeLimitReached}, Texts)
+        ServiceMasterData.dtLiveScanModels.Rows.Clear()
+    End Sub
+
+    <Fact>
+    Public Sub RemovingASheetOrTurningTheModuleOffDropsItsTransactions()
+        Dim Folder As String = TestProject.Create("XLRemove")
+        AddAccounts()
+        WriteSheet(Path.Combine(Folder, "a.xlsx"), 100, 100)
+        WriteSheet(Path.Combine(Folder, "b.xlsx"), 50, 50)
+        Register("...\", "a.xlsx") : Register("...\", "b.xlsx")
+        Dim IdA As Long = Model("a.xlsx").ModelAutoID, IdB As Long = Model("b.xlsx").ModelAutoID
+        Scan()
+        MainForm.IntegrityCtrl = New IntegrityControl
+        MainForm.IntegrityEng = New IntegrityEngine
+
+        Dim F As ScannerForm = My.Forms.ScannerForm
+        F.Show()
+        Try
+            ' Remove sheet: the selected registration and its transactions go, a rescan is asked
+            F.DataGridView1.Rows(0).Selected = True
+            ExecRqTrScanAll = False
+            F.tsbtnRemoveSheet.PerformClick()
+            Assert.True(ExecRqTrScanAll)
+            Assert.Equal({"b.xlsx"}, ServiceMasterData.dtLiveScanModels.Rows.Cast(Of MainStorageDataSet.LiveScanModelsRow).Select(Function(r) r.Workbook))
+            Assert.Empty(ScannerAmounts(IdA))
+            Assert.Equal(4, ScannerAmounts(IdB).Length)
+
+            ' Module off: every XLSync transaction goes and the setting follows the button
+            ExecRqTrScanAll = False
+            F.tsbtnUseModule.Checked = False
+            Assert.False(My.Settings.p_UseModuleScanner)
+            Assert.True(ExecRqTrScanAll)
+            Assert.Empty(ScannerAmounts(IdB))
+        Finally
+            F.Close()
+        End Try
+        ServiceMasterData.dtLiveScanModels.Rows.Clear()
     End Sub
 
 End Class

@@ -97,7 +97,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Looks up a localized string similar to Actuals are read-only while the Actuals module is switched off..
+        '''  Looks up a localized string similar to The entity total of all cost centres is read-only. Choose a cost centre to enter actuals..
         '''</summary>
         Friend ReadOnly Property ActualsFormMsgReadOnlyMode() As String
             Get
