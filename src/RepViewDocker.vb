@@ -69,7 +69,7 @@ Public Class RepViewDocker
       Return b_OldState
     End Get
     Set(value As StateEnum)
-      b_OldState = value
+      If value <> StateEnum.StateEdit Then b_OldState = value
     End Set
   End Property
 

@@ -68,6 +68,7 @@ Public Class MasterDataTests
     <Fact>
     Public Sub ExcelImportStoresTheFileRowsOverTheSameIds()
         Dim Folder As String = TestProject.Create("ImportScen")
+        My.Settings.p_UseStructureScenarios = True
         ServiceMasterData.dtScenarios.Rows.Add("BASE", "Old text", 0, "")
         ServiceMasterData.UpdateScenarios()
 

@@ -9,6 +9,9 @@ Public Class TemplatesTests
     End Property
 
     Private Shared Function OpenEditor() As RepTemplatesEditor
+        ' a fresh instance, bound to the project of this test (the lines class takes the
+        ' connection when the form is made)
+        Forms.RepTemplatesEditor = Nothing
         Dim Ed As RepTemplatesEditor = Forms.RepTemplatesEditor
         Ed.Show()
         Application.DoEvents()
