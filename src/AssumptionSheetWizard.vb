@@ -112,6 +112,8 @@ Public Class AssumptionSheetWizard
         ' Keeps the designer's default sheet name so Browse can restore it.
         tscbSheet.Tag = tscbSheet.Text
         tstbOrigin.Text = "B2"
+        ' Mono lays the box out at its text box's width, which the item's designer Size does not reach.
+        tstbOrigin.TextBox.Width = tstbOrigin.Width
         OriginRow = 2
 
         ToolStripMainMenu.Renderer = mmRenderer

@@ -338,6 +338,7 @@ Partial Public Class UniViewControl
             OwnerViewDocker.NeedsReset = True
             OwnerViewDocker.State = RepViewDocker.StateEnum.StateError
         ElseIf e.Error IsNot Nothing Then
+Console.WriteLine("DBG ERR " & e.Error.ToString)
             OwnerViewDocker.NeedsReset = True
             OwnerViewDocker.State = RepViewDocker.StateEnum.StateError
         Else

@@ -136,6 +136,32 @@ Public Class ActualsTests
         Assert.Equal("[A] Account ID,[B] Credit,[C] CC1", Hdrs)
     End Sub
 
+    <Fact>
+    Public Sub CustomHeaderNameEditedInTheWizardIsUsedAndKept()
+        EngineTests.NewEngineProject("ImportHeaders")
+        Dim Xlsx As String = Workbook("betrag.xlsx",
+            {"Period", "Account ID", "Centre ID", "Credit", "Betrag"}, {"2014M01", "4000", "CC1", "C", 100.0})
+        Dim CanImport As Boolean
+        AnswerDialog(Of ImportFromExcelWizard)(DialogResult.Cancel,
+            Sub(w)
+                w.ImportEngine.xlFilePath = Xlsx
+                GetType(ImportFromExcelWizard).GetMethod("GetSheetNames", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, Nothing)
+                ' the user types the sheet's header for Amount into the hosted header form
+                Dim g As DataGridView = My.Forms.HeadersSetupForm.DataGridViewFields
+                g.CurrentCell = g(My.Forms.HeadersSetupForm.CustomHeadersCol.Name, 5)
+                g.BeginEdit(True)
+                g.EditingControl.Text = "Betrag"
+                g.EndEdit()
+                w.btnPreview.PerformClick()
+                CanImport = w.btnImport.Enabled
+                If CanImport Then w.btnImport.PerformClick()
+            End Sub)
+        Assert.True(New ImportFromExcelWizard().ShowDialog("Actuals"))
+        Assert.True(CanImport)
+        Assert.Equal({"2014.01 4000 CC1 Cr 100"}, StoredHFI())
+        Assert.Equal("Period|Account ID|Centre ID|Project ID|Credit|Betrag", My.Settings.ImportExportActualsCustomHeaders)
+    End Sub
+
     ' ---- Publish to Excel (PublishAnyTableToExcel)
 
     <Fact>

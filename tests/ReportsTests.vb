@@ -153,6 +153,24 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub ZZDash()
+        NewReportProject("RepDash")
+        ShowViewer()
+        Try
+            Viewer.RepViewerTopPanel.tsbtnNew.PerformClick()
+            Dim Docker As RepViewDocker = Viewer.ActiveViewDocker
+            WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateNew)
+            GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Viewer.ParamsPanelCtrl.RepTypeDropDownToolStrip, {New ToolStripItemClickedEventArgs(Viewer.ParamsPanelCtrl.tsbtnDashboard)})
+            Viewer.ParamsPanelCtrl.tscbRepTemp.ComboBox.SelectedValue = "PL"
+            Viewer.RefreshViewPanelCtrl.btnRefresh.PerformClick()
+            WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateOK OrElse Docker.State = RepViewDocker.StateEnum.StateError, 8)
+            Console.WriteLine("DBG " & Docker.State.ToString & " busy=" & Docker.UVC.ViewerCtrlBW.IsBusy)
+        Finally
+            Viewer.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReportTabsOpenRenameAndClose()
         NewReportProject("RepTabs")
         ShowViewer()

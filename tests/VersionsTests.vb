@@ -37,4 +37,30 @@ Public Class VersionsTests
         Form.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub SearchBoxFiltersVersionsByIdOrName()
+        EngineTests.NewEngineProject("VersionsSearch")
+        Dim Form As VersionsForm = My.Forms.VersionsForm
+        Form.Show()
+        For Each v As String() In {New String() {"Budget", "First budget"}, New String() {"Forecast", "Spring forecast"}, New String() {"Q3", "50% O'Brien"}}
+            AnswerDialog(Of VersionsAddPlanDialog)(DialogResult.OK, Sub(d)
+                                                                        d.tbPlanID.Text = v(0)
+                                                                        d.tbPlanDescr.Text = v(1)
+                                                                        d.btnOK.PerformClick()
+                                                                    End Sub)
+            Form.tsbtnNew.PerformClick()
+        Next
+        Dim Shown As Func(Of String) = Function() String.Join(",", From r As DataGridViewRow In Form.DataGridView1.Rows Where Not r.IsNewRow Select CStr(r.Cells("PlanID").Value))
+        Assert.Equal("Budget,Forecast,Q3", Shown())
+        Form.tsTextBoxFind.Text = "SPRING"      ' a name, in any case
+        Assert.Equal("Forecast", Shown())
+        Form.tsTextBoxFind.Text = "bud"         ' an ID
+        Assert.Equal("Budget", Shown())
+        Form.tsTextBoxFind.Text = "0% o'"       ' wildcards and quotes match as typed
+        Assert.Equal("Q3", Shown())
+        Form.tsbtnClear.PerformClick()
+        Assert.Equal("Budget,Forecast,Q3", Shown())
+        Form.Close()
+    End Sub
+
 End Class
