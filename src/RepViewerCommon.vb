@@ -130,12 +130,14 @@ Module RepViewerCommon
     End Function
 
     ''' <summary>
-    ''' Line kinds of engine X (view type 0), with the report type codes of engine Z.
+    ''' Line kinds of engine X. Engine X builds its lines only for these codes, and it runs for the
+    ''' view types 0 (Simple) and, inside engine Z, 1 (Compare) and 3 (Dashboard), so each of
+    ''' those must be one of them.
     ''' </summary>
     Public Enum ViewTypes
         Other = 0
         Bal = ReportType.BalanceSheet
-        PL = ReportType.DetailedIncomeStatement
+        PL = ReportType.DetailedCashFlow
     End Enum
 
 End Module

@@ -338,7 +338,6 @@ Partial Public Class UniViewControl
             OwnerViewDocker.NeedsReset = True
             OwnerViewDocker.State = RepViewDocker.StateEnum.StateError
         ElseIf e.Error IsNot Nothing Then
-Console.WriteLine("DBG ERR " & e.Error.ToString)
             OwnerViewDocker.NeedsReset = True
             OwnerViewDocker.State = RepViewDocker.StateEnum.StateError
         Else

@@ -91,10 +91,16 @@ Public Class ReportsTests
         End With
     End Function
 
-    ''' <summary>Shows the Reports module; the closing form turns the traffic manager off, which the tests have no main window for.</summary>
+    ''' <summary>Shows the Reports module (without a traffic manager, which the tests run themselves).</summary>
     Private Shared Sub ShowViewer()
-        If EngineTests.Main.TrMan Is Nothing Then EngineTests.Main.TrMan = New TransactionsManager
         Viewer.Show()
+    End Sub
+
+    ''' <summary>Closes it; closing turns the main window's traffic manager off, so one must exist.</summary>
+    Private Shared Sub CloseViewer()
+        EngineTests.Main.TrMan = New TransactionsManager
+        Viewer.Close()
+        EngineTests.Main.TrMan = Nothing
     End Sub
 
     <Fact>
@@ -118,7 +124,7 @@ Public Class ReportsTests
             Viewer.ParamsPanelCtrl.SwitchParamsChangedStatus(False)
             Assert.Equal(RepViewDocker.StateEnum.StateOK, Docker.State)
         Finally
-            Viewer.Close()
+            CloseViewer()
         End Try
     End Sub
 
@@ -133,7 +139,7 @@ Public Class ReportsTests
         Global.SolnoLix.My.MyProject.Forms.VersionsForm.tsbtnNew.PerformClick()
         Assert.NotNull(ServiceMasterData.dtLibraryPlans.Rows.Find("V1"))
         EngineTests.AddActuals(2014.04D, "4000", True, 40D)
-        ExecRqTrActuals = True
+        ExecRqTrRecalcAll = True
         EngineTests.RunEngine()
 
         ShowViewer()
@@ -148,25 +154,21 @@ Public Class ReportsTests
             Assert.Equal(40D, LineValue(Docker, "2", "A2014M04"))
             Assert.Equal(0D, LineValue(Docker, "2", "B2014M04"))
         Finally
-            Viewer.Close()
+            CloseViewer()
         End Try
     End Sub
 
     <Fact>
-    Public Sub ZZDash()
+    Public Sub DashboardViewShowsOnlyTheFirstSource()
         NewReportProject("RepDash")
         ShowViewer()
         Try
-            Viewer.RepViewerTopPanel.tsbtnNew.PerformClick()
-            Dim Docker As RepViewDocker = Viewer.ActiveViewDocker
-            WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateNew)
-            GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Viewer.ParamsPanelCtrl.RepTypeDropDownToolStrip, {New ToolStripItemClickedEventArgs(Viewer.ParamsPanelCtrl.tsbtnDashboard)})
-            Viewer.ParamsPanelCtrl.tscbRepTemp.ComboBox.SelectedValue = "PL"
-            Viewer.RefreshViewPanelCtrl.btnRefresh.PerformClick()
-            WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateOK OrElse Docker.State = RepViewDocker.StateEnum.StateError, 8)
-            Console.WriteLine("DBG " & Docker.State.ToString & " busy=" & Docker.UVC.ViewerCtrlBW.IsBusy)
+            Dim Docker As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnDashboard)
+            Assert.Equal({250D, 175D}, {LineValue(Docker, "2", "A2014"), LineValue(Docker, "1", "A2014")})
+            Assert.True(Docker.UVC.DataGridView1.Columns("A2014").Visible)
+            Assert.False(Docker.UVC.DataGridView1.Columns("B2014").Visible)
         Finally
-            Viewer.Close()
+            CloseViewer()
         End Try
     End Sub
 
@@ -209,7 +211,7 @@ Public Class ReportsTests
             Assert.Same(Second, Viewer.ActiveViewDocker)
             Assert.Equal("Renamed view", Viewer.Params.RepViewID)
         Finally
-            Viewer.Close()
+            CloseViewer()
         End Try
     End Sub
 

@@ -19,6 +19,8 @@ Friend Module TestProject
             .AppDbLibraryConnString = "Data Source=" & Folder & "\" & .AppDbFileLibrary
         End With
         AppFrame.AppStart()
+        ' Transactions live in one app-level database, which a switch of project recalculates.
+        Call New TransactionsDataSetTableAdapters.TransactionsTableAdapter().DeleteAllTransactions()
         Return Folder
     End Function
 
