@@ -53,6 +53,9 @@ Public Class ImportExportTests
         If W.TabControl1.SelectedIndex = W.TabControl1.TabPages.Count - 1 Then Log = W.TextBoxLog.Text
         W.Close()
         Application.DoEvents()
+        ' the engine asks after the editor and actuals forms through their default instances
+        Forms.RepTemplatesEditor = Nothing
+        Forms.ActualsForm = Nothing
         Return Log
     End Function
 

@@ -57,6 +57,7 @@ Public Class StartTests
         Try
             AnswerDialog(Of FatalErrorDialog)(DialogResult.Ignore)
             Application.OnThreadException(New InvalidOperationException("Boom 42"))
+            Application.DoEvents()   ' the dialog's end leaves a message that would close the next one at once
         Finally
             AppFrame.UnregisterExceptionHandlers()
         End Try
