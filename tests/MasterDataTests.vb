@@ -152,4 +152,39 @@ Public Class MasterDataTests
         Assert.Equal("E", Stored.dtAccounts.FindByAccountID("F20").AccountType)
     End Sub
 
+    <Fact>
+    Public Sub AccountTypedIntoTheNewRowIsStoredWithItsValues()
+        TestProject.Create("NewAcct")
+        ServiceMasterData.dtAccounts.Rows.Add("4000", "F1", "Sales", "", "I", 0, "")
+        ServiceMasterData.UpdateAccounts()
+        My.Settings.p_UseStructureAccounts = True
+        Dim Form As New BaseStructureForm
+        Try
+            Form.Show()
+            Application.DoEvents()
+            Dim Grid As DataGridView = Form.DataGridView1
+            ' New puts the caret in the ID cell of a new row; the user types the ID, a description
+            ' and picks the type
+            Form.tsbtnNew.PerformClick()
+            Dim NewRow As Integer = Grid.CurrentCell.RowIndex
+            For Each Entry As String() In {New String() {"AccountID", "5000"}, New String() {"Description1", "Costs"}, New String() {"AccountType", "E"}}
+                Grid.CurrentCell = Grid(Entry(0), NewRow)
+                Grid.BeginEdit(True)
+                If TypeOf Grid.EditingControl Is ComboBox Then CType(Grid.EditingControl, ComboBox).SelectedValue = Entry(1) Else Grid.EditingControl.Text = Entry(1)
+                Grid.NotifyCurrentCellDirty(True)
+                Assert.True(Grid.EndEdit())
+            Next
+            Assert.Equal("Expense", Grid("AccountType", NewRow).FormattedValue)
+            Grid.CurrentCell = Grid("AccountID", 0)
+        Finally
+            Form.Close()
+        End Try
+
+        Dim Stored As New AccountsClass
+        Stored.Load()
+        Assert.Equal({"4000", "5000"}, Ids(Stored.dtAccounts, "AccountID"))
+        Assert.Equal("Costs", Stored.dtAccounts.FindByAccountID("5000").Description1)
+        Assert.Equal("E", Stored.dtAccounts.FindByAccountID("5000").AccountType)
+    End Sub
+
 End Class

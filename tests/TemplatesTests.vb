@@ -142,4 +142,33 @@ Public Class TemplatesTests
         Assert.True(ServiceMasterData.dtRepTemplates.Rows.Cast(Of MainStorageDataSet.RepTemplatesRow).All(Function(r) r.StatusCode = 0))
     End Sub
 
+    <Fact>
+    Public Sub FunctionPickedInTheComboShowsItsTextAndIsStoredAsItsCode()
+        TestProject.Create("TplCombo")
+        Dim Ed As RepTemplatesEditor = OpenEditor()
+        Try
+            NewTemplate("PL", "Profit", False)
+            Ed.tsbtnInsertLine.PerformClick()
+            Ed.tsbtnInsertLine.PerformClick()
+            Dim Grid As DataGridView = Ed.DataGridView1
+            Grid("Description1", 0).Value = "Result"
+            Grid.CurrentCell = Grid(Ed.LineFunctionCol.Index, 0)
+            Grid.BeginEdit(True)
+            Dim Combo As ComboBox = CType(Grid.EditingControl, ComboBox)
+            Combo.SelectedIndex = Combo.FindStringExact("Sum")
+            Grid.NotifyCurrentCellDirty(True)
+            Assert.True(Grid.EndEdit())
+            Assert.Equal("Sum", Grid(Ed.LineFunctionCol.Index, 0).FormattedValue)
+            Grid.CurrentCell = Grid("Description1", 1)
+            My.Settings.p_UseStructureAccounts = False
+            Ed.Close()
+        Finally
+            My.Settings.p_UseStructureAccounts = True
+        End Try
+
+        Dim Lines As New RepTemplateLinesClass
+        Assert.True(Lines.LoadRepTemplateLines("PL"))
+        Assert.Equal(2S, Lines.dtRepTemplateLines.Rows.Cast(Of MainStorageDataSet.RepTemplateLinesRow).Single(Function(r) r.Description1 = "Result").LineFunction)
+    End Sub
+
 End Class
