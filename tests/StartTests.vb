@@ -54,11 +54,13 @@ Public Class StartTests
         Dim Folder As String = TestProject.Create("Err")
         AppLog.Initialize()
         AppFrame.RegisterExceptionHandlers()
+        ' The application framework may report the error too, each with its own dialog.
+        Dim Answers As Timer = AnswerDialog(Of FatalErrorDialog)(DialogResult.Ignore, EveryOne:=True)
         Try
-            AnswerDialog(Of FatalErrorDialog)(DialogResult.Ignore)
             Application.OnThreadException(New InvalidOperationException("Boom 42"))
             Application.DoEvents()   ' the dialog's end leaves a message that would close the next one at once
         Finally
+            Answers.Stop()
             AppFrame.UnregisterExceptionHandlers()
         End Try
         Assert.Contains(Directory.GetFiles(Path.Combine(Folder, "Errors")), Function(f) File.ReadAllText(f).Contains("Boom 42"))

@@ -40,17 +40,17 @@ Friend Module TestProject
 End Module
 
 ''' <summary>
-''' Answers the next modal dialog of type T that opens: Seen gets the form once it is shown, then
-''' the dialog closes with Result.
+''' Answers the next modal dialog of type T that opens (with EveryOne, each one until the returned
+''' timer is stopped): Seen gets the form once it is shown, then the dialog closes with Result.
 ''' </summary>
 Friend Module DialogAnswer
 
-    Friend Sub AnswerDialog(Of T As Form)(ByVal Result As DialogResult, Optional ByVal Seen As Action(Of T) = Nothing)
+    Friend Function AnswerDialog(Of T As Form)(ByVal Result As DialogResult, Optional ByVal Seen As Action(Of T) = Nothing, Optional ByVal EveryOne As Boolean = False) As Timer
         Dim Tmr As New Timer With {.Interval = 200}
         AddHandler Tmr.Tick, Sub()
                                  For Each F As Form In Application.OpenForms
-                                     If TypeOf F Is T AndAlso F.Visible Then
-                                         Tmr.Stop()
+                                     If TypeOf F Is T AndAlso F.Visible AndAlso F.DialogResult = DialogResult.None Then
+                                         If Not EveryOne Then Tmr.Stop()
                                          If Seen IsNot Nothing Then Seen(CType(F, T))
                                          F.DialogResult = Result
                                          Exit For
@@ -58,6 +58,7 @@ Friend Module DialogAnswer
                                  Next
                              End Sub
         Tmr.Start()
-    End Sub
+        Return Tmr
+    End Function
 
 End Module
