@@ -55,7 +55,7 @@ Public Class BaseStructureForm
     Private WithEvents CurGridView As DataGridView
     Private CurDT As DataTable
     Private CurBinding As BindingSource
-    Private ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing ' for the Mono mends in the combo set-up and tsbtnNew_Click
+    Private ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing ' for the Mono mend in tsbtnNew_Click
     Private AcctTypeStr As String
     Private AcctType() As String
     Dim dtAcctType As New DataTable
@@ -116,7 +116,7 @@ Public Class BaseStructureForm
 
         col = DataGridView1.Columns("AccountType")
         col.ReadOnly = False
-        If OnMono Then col.CellTemplate = New MonoComboBoxCell With {.DisplayStyle = col.DisplayStyle, .FlatStyle = col.FlatStyle} ' Mono: see MonoComboBoxCell
+        MonoComboBoxCell.UseUnderMono(col)
         ' The items are cleared before DataSource is set because a combo column takes its values
         ' from one or the other.
         col.Items.Clear()

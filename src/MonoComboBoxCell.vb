@@ -6,6 +6,14 @@
 Friend Class MonoComboBoxCell
     Inherits DataGridViewComboBoxCell
 
+    ''' <summary>
+    ''' Under Mono, gives Col this cell, keeping the designer's look; on .NET it does nothing. Call it
+    ''' before the column's DataSource is set.
+    ''' </summary>
+    Friend Shared Sub UseUnderMono(ByVal Col As DataGridViewComboBoxColumn)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Col.CellTemplate = New MonoComboBoxCell With {.DisplayStyle = Col.DisplayStyle, .FlatStyle = Col.FlatStyle}
+    End Sub
+
     Private Function Map(Value As Object, FromCol As String, ToCol As String) As Object
         For Each Row As DataRow In CType(DataSource, DataTable).Rows
             If Row(FromCol).ToString = Convert.ToString(Value) Then Return Row(ToCol)

@@ -116,7 +116,7 @@ Partial Public Class RepTemplatesEditor
         'set up the LineType code column
         col = Me.LineType
         col.ReadOnly = False
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then col.CellTemplate = New MonoComboBoxCell With {.DisplayStyle = col.DisplayStyle, .FlatStyle = col.FlatStyle} ' Mono: see MonoComboBoxCell
+        MonoComboBoxCell.UseUnderMono(col)
         col.Items.Clear()
         col.DataSource = dtLineType
         col.ValueMember = "LineTypeChr"
@@ -139,7 +139,7 @@ Partial Public Class RepTemplatesEditor
         'set up the Function combo column
         col = Me.LineFunctionCol
         col.ReadOnly = False
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then col.CellTemplate = New MonoComboBoxCell With {.DisplayStyle = col.DisplayStyle, .FlatStyle = col.FlatStyle} ' Mono: see MonoComboBoxCell
+        MonoComboBoxCell.UseUnderMono(col)
         col.Items.Clear()
         col.DataSource = dtLineFunction
         col.ValueMember = "LineFunctionCode"

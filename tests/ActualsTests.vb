@@ -36,20 +36,6 @@ Public Class ActualsTests
 
     ' ---- Import from Excel (ImportFromExcelWizard("Actuals") with ImportFromExcelEngine and ImportFromXlsActualsClass)
 
-    ''' <summary>Writes one sheet: rows of cells from row 0, Nothing leaves a cell empty.</summary>
-    Private Shared Function Workbook(ByVal Name As String, ByVal ParamArray Rows As Object()()) As String
-        Dim f As New GemBox.Spreadsheet.ExcelFile
-        Dim ws As GemBox.Spreadsheet.ExcelWorksheet = f.Worksheets.Add("Data")
-        For r As Integer = 0 To Rows.Length - 1
-            For c As Integer = 0 To Rows(r).Length - 1
-                If Rows(r)(c) IsNot Nothing Then ws.Cells(r, c).Value = Rows(r)(c)
-            Next
-        Next
-        Dim FilePath As String = Path.Combine(My.Settings.AppDbFolder, Name)
-        If Name.EndsWith(".xls") Then f.SaveXls(FilePath) Else f.SaveXlsx(FilePath)
-        Return FilePath
-    End Function
-
     ''' <summary>
     ''' Opens the wizard as Actuals > Import from Excel does and, while it runs, picks each file
     ''' (Steps: path, layout index, period or Nothing) as the user does, previews and, when Import,
@@ -93,7 +79,7 @@ Public Class ActualsTests
     <Fact>
     Public Sub FlatSheetImportsIntoHFIFromItsHeaderRow()
         EngineTests.NewEngineProject("ImportFlat")
-        Dim Xlsx As String = Workbook("flat.xlsx",
+        Dim Xlsx As String = TestProject.Workbook("flat.xlsx",
             {"Actuals"}, {}, {"Period", "Account ID", "Centre ID", "Project ID", "Credit", "Amount"},
             {"2014M01", "4000", "CC1", Nothing, "C", 100.0}, {"2014M02", "4000", "CC1", Nothing, "C", 110.0},
             {"2014M01", "5000", "CC1", Nothing, "D", 60.0}, {"2014M02", "5000", "CC1", Nothing, "D", 65.0})
@@ -107,7 +93,7 @@ Public Class ActualsTests
     <Fact>
     Public Sub BadNumberAndUnknownAccountAreListedNotImported()
         EngineTests.NewEngineProject("ImportBad")
-        Dim Xls As String = Workbook("bad.xls",
+        Dim Xls As String = TestProject.Workbook("bad.xls",
             {"Period", "Account ID", "Centre ID", "Project ID", "Credit", "Amount"},
             {"2014M01", "4000", "CC1", Nothing, "C", 100.0},
             {"2014M02", "4000", "CC1", Nothing, "C", "abc"},
@@ -122,10 +108,10 @@ Public Class ActualsTests
     <Fact>
     Public Sub PeriodsAndCentresAsColumnsImportTheSameValues()
         EngineTests.NewEngineProject("ImportCols")
-        Dim Xls As String = Workbook("periods.xls",
+        Dim Xls As String = TestProject.Workbook("periods.xls",
             {"Account ID", "Centre ID", "Credit", "2014M01", "2014M02"},
             {"4000", "CC1", "C", 100.0, 110.0}, {"5000", "CC1", "D", 60.0, 65.0})
-        Dim Xlsx As String = Workbook("centres.xlsx",
+        Dim Xlsx As String = TestProject.Workbook("centres.xlsx",
             {"Account ID", "Credit", "CC1"}, {"4000", "C", 110.0}, {"5000", "D", 65.0})
         Dim Hdrs As String = ""
         ' the centres sheet holds the chosen period (2) only; it overwrites the same values
@@ -139,7 +125,7 @@ Public Class ActualsTests
     <Fact>
     Public Sub CustomHeaderNameEditedInTheWizardIsUsedAndKept()
         EngineTests.NewEngineProject("ImportHeaders")
-        Dim Xlsx As String = Workbook("betrag.xlsx",
+        Dim Xlsx As String = TestProject.Workbook("betrag.xlsx",
             {"Period", "Account ID", "Centre ID", "Credit", "Betrag"}, {"2014M01", "4000", "CC1", "C", 100.0})
         Dim CanImport As Boolean
         AnswerDialog(Of ImportFromExcelWizard)(DialogResult.Cancel,

@@ -5,23 +5,6 @@ Imports GemBox.Spreadsheet
 ''' </summary>
 Public Class ExcelTests
 
-    ''' <summary>Closes message boxes as they open and collects their texts until Tmr is stopped.</summary>
-    Friend Shared Function AnswerMessageBoxes(ByRef Tmr As Timer) As List(Of String)
-        Dim Texts As New List(Of String)
-        Tmr = New Timer With {.Interval = 100}
-        AddHandler Tmr.Tick, Sub()
-                                 For Each F As Form In Application.OpenForms.Cast(Of Form).ToList
-                                     If F.GetType.Name = "MessageBoxForm" AndAlso F.Visible Then
-                                         Dim Fld As Reflection.FieldInfo = F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                         Texts.Add(If(Fld Is Nothing, F.Text, CStr(Fld.GetValue(F))))
-                                         F.DialogResult = DialogResult.OK
-                                     End If
-                                 Next
-                             End Sub
-        Tmr.Start()
-        Return Texts
-    End Function
-
     Private Shared Function BigTable() As DataTable
         Dim dt As New DataTable("Big")
         dt.Columns.Add("Name", GetType(String))

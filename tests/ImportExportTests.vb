@@ -35,17 +35,8 @@ Public Class ImportExportTests
         W.TextBoxSepChr.Text = ";"
         W.CheckBoxHeaderRow.Checked = True
         W.btnForward.PerformClick()
-        Dim Texts As New List(Of String)
-        Dim Tmr As New Timer With {.Interval = 100}
-        AddHandler Tmr.Tick, Sub()
-                                 For Each F As Form In Application.OpenForms.Cast(Of Form).ToList
-                                     If F.GetType.Name = "MessageBoxForm" AndAlso F.Visible Then
-                                         Texts.Add(CStr(F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
-                                         F.DialogResult = Answer
-                                     End If
-                                 Next
-                             End Sub
-        Tmr.Start()
+        Dim Tmr As Timer = Nothing
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr, Answer)
         W.btnOK.PerformClick()
         Tmr.Stop()
         If Boxes IsNot Nothing Then Boxes.AddRange(Texts)

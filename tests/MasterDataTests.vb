@@ -31,23 +31,6 @@ Public Class MasterDataTests
         Assert.Equal({"BASE"}, Ids(ServiceMasterData.dtScenarios, "ScenarioID"))
     End Sub
 
-    ''' <summary>Writes a one-sheet workbook as the user would bring it.</summary>
-    Private Shared Function MakeWorkbook(Folder As String, Header As String(), ParamArray Rows As String()()) As String
-        Dim Wbk As New ExcelFile
-        Dim Ws As ExcelWorksheet = Wbk.Worksheets.Add("Sheet1")
-        For c As Integer = 0 To Header.Length - 1
-            Ws.Cells(0, c).Value = Header(c)
-        Next
-        For r As Integer = 0 To Rows.Length - 1
-            For c As Integer = 0 To Rows(r).Length - 1
-                Ws.Cells(r + 1, c).Value = Rows(r)(c)
-            Next
-        Next
-        Dim FilePath As String = Path.Combine(Folder, "import.xlsx")
-        Wbk.SaveXlsx(FilePath)
-        Return FilePath
-    End Function
-
     ''' <summary>The wizard's steps below its dialog: file, sheet, header row, preview.</summary>
     Private Shared Function Prefetch(ModuleName As String, FilePath As String, Fields As String, Required As String, Headers As String) As ImportFromExcelEngine
         Dim Wizard As New ImportFromExcelWizard
@@ -56,8 +39,8 @@ Public Class MasterDataTests
         Wizard.Show()
         Dim Engine As ImportFromExcelEngine = Wizard.ImportEngine
         Engine.xlFilePath = FilePath
-        Assert.Equal({"Sheet1"}, Engine.GetSheetNames().Cast(Of String).ToArray)
-        Engine.SelSheetName = "Sheet1"
+        Assert.Equal({"Data"}, Engine.GetSheetNames().Cast(Of String).ToArray)
+        Engine.SelSheetName = "Data"
         Engine.TableFields = Fields.Split("|"c)
         Engine.TableFieldOblig = Required.Split("|"c)
         Engine.TableHeaders = Headers.Split("|"c)
@@ -67,12 +50,12 @@ Public Class MasterDataTests
 
     <Fact>
     Public Sub ExcelImportStoresTheFileRowsOverTheSameIds()
-        Dim Folder As String = TestProject.Create("ImportScen")
+        TestProject.Create("ImportScen")
         My.Settings.p_UseStructureScenarios = True
         ServiceMasterData.dtScenarios.Rows.Add("BASE", "Old text", 0, "")
         ServiceMasterData.UpdateScenarios()
 
-        Dim FilePath As String = MakeWorkbook(Folder, {"Scenario ID", "Description"}, {"BASE", "Base case"}, {"HIGH", "Upside"})
+        Dim FilePath As String = TestProject.Workbook("import.xlsx", {"Scenario ID", "Description"}, {"BASE", "Base case"}, {"HIGH", "Upside"})
         Dim Engine As ImportFromExcelEngine = Prefetch("Scenarios", FilePath, My.Settings.ImportExportScenariosFieldNames,
                                                        My.Settings.ImportExportScenariosFieldsRequired, My.Resources.ImportExportScenariosDefHeaders)
         Assert.True(Engine.PrefetchTable())
@@ -88,8 +71,8 @@ Public Class MasterDataTests
 
     <Fact>
     Public Sub ExcelImportRefusesEmptyOrRepeatedIdsAndWrongTypes()
-        Dim Folder As String = TestProject.Create("ImportBad")
-        Dim FilePath As String = MakeWorkbook(Folder, {"Account ID", "FSI", "Description 1", "Description 2", "Account type"},
+        TestProject.Create("ImportBad")
+        Dim FilePath As String = TestProject.Workbook("import.xlsx", {"Account ID", "FSI", "Description 1", "Description 2", "Account type"},
                                               {"4000", "F1", "Sales", "", "i"}, {"4000", "F1", "Again", "", "I"},
                                               {"6000", "F3", "Odd", "", "Q"}, {"", "F2", "No id", "", "E"})
         Dim Engine As ImportFromExcelEngine = Prefetch("Accounts", FilePath, My.Settings.ImportExportAccountsFieldNames,

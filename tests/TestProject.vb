@@ -24,6 +24,20 @@ Friend Module TestProject
         Return Folder
     End Function
 
+    ''' <summary>Writes a one-sheet workbook in the project folder (.xls or .xlsx by the name): rows of cells from row 0, Nothing leaves a cell empty.</summary>
+    Friend Function Workbook(ByVal Name As String, ByVal ParamArray Rows As Object()()) As String
+        Dim f As New GemBox.Spreadsheet.ExcelFile
+        Dim ws As GemBox.Spreadsheet.ExcelWorksheet = f.Worksheets.Add("Data")
+        For r As Integer = 0 To Rows.Length - 1
+            For c As Integer = 0 To Rows(r).Length - 1
+                If Rows(r)(c) IsNot Nothing Then ws.Cells(r, c).Value = Rows(r)(c)
+            Next
+        Next
+        Dim FilePath As String = Path.Combine(My.Settings.AppDbFolder, Name)
+        If Name.EndsWith(".xls") Then f.SaveXls(FilePath) Else f.SaveXlsx(FilePath)
+        Return FilePath
+    End Function
+
     ''' <summary>
     ''' Shows the main window as the start does and waits until its first module is open.
     ''' </summary>
@@ -59,6 +73,23 @@ Friend Module DialogAnswer
                              End Sub
         Tmr.Start()
         Return Tmr
+    End Function
+
+    ''' <summary>Closes message boxes with Answer as they open and collects their texts until Tmr is stopped.</summary>
+    Friend Function AnswerMessageBoxes(ByRef Tmr As Timer, Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim Texts As New List(Of String)
+        Tmr = New Timer With {.Interval = 100}
+        AddHandler Tmr.Tick, Sub()
+                                 For Each F As Form In Application.OpenForms.Cast(Of Form).ToList
+                                     If F.GetType.Name = "MessageBoxForm" AndAlso F.Visible Then
+                                         Dim Fld As Reflection.FieldInfo = F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                         Texts.Add(If(Fld Is Nothing, F.Text, CStr(Fld.GetValue(F))))
+                                         F.DialogResult = Answer
+                                     End If
+                                 Next
+                             End Sub
+        Tmr.Start()
+        Return Texts
     End Function
 
 End Module

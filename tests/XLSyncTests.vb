@@ -155,7 +155,7 @@ Public Class XLSyncTests
         Dim F As ScannerForm = My.Forms.ScannerForm
         F.Show()
         Dim Tmr As Timer = Nothing
-        Dim Texts As List(Of String) = ExcelTests.AnswerMessageBoxes(Tmr)
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr)
         Try
             F.tsbtnAddSheets.PerformClick()
             F.tsbtnNewSheet.PerformClick()
