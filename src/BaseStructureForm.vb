@@ -55,7 +55,6 @@ Public Class BaseStructureForm
     Private WithEvents CurGridView As DataGridView
     Private CurDT As DataTable
     Private CurBinding As BindingSource
-    Private ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing ' for the Mono mend in tsbtnNew_Click
     Private AcctTypeStr As String
     Private AcctType() As String
     Dim dtAcctType As New DataTable
@@ -333,10 +332,6 @@ Public Class BaseStructureForm
 
     Private Sub tsbtnNew_Click(sender As Object, e As EventArgs) Handles tsbtnNew.Click
         Try 'if the user is fast in moving the mouse clicking on New may result in an exception.
-            ' Mono's grid commits its placeholder row empty as soon as it is entered, before the typed
-            ' values reach it. Under Mono New adds the row itself, just above the placeholder (taken
-            ' away meanwhile, or Mono's grid adds a row of its own).
-            If OnMono Then CurGridView.AllowUserToAddRows = False : CurBinding.AddNew() : CurGridView.AllowUserToAddRows = True
             ' In an empty grid the placeholder is row 0. Either way the caret lands in the first
             ' column of the new row.
             If CurGridView.NewRowIndex = 0 Then
@@ -344,7 +339,7 @@ Public Class BaseStructureForm
                 CurGridView.CurrentCell.Selected = True
                 CurGridView.BeginEdit(True)
             Else
-                CurGridView.CurrentCell = CurGridView(0, CurGridView.NewRowIndex - If(OnMono, 1, 0))
+                CurGridView.CurrentCell = CurGridView(0, CurGridView.NewRowIndex)
                 CurGridView.CurrentCell.Selected = True
                 CurGridView.BeginEdit(True)
             End If

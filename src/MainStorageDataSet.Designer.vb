@@ -244,6 +244,7 @@ Partial Public Class MainStorageDataSet
             Me.columnDescription1.AllowDBNull = false
             Me.columnDescription1.MaxLength = 160
             Me.columnDescription2.MaxLength = 160
+            Me.columnStatusCode.DefaultValue = CType(0,Byte)
             Me.columnAccountType.MaxLength = 1
             Me.columnStatusDescription.MaxLength = 255
         End Sub

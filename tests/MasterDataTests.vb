@@ -170,4 +170,81 @@ Public Class MasterDataTests
         Assert.Equal("E", Stored.dtAccounts.FindByAccountID("5000").AccountType)
     End Sub
 
+    ''' <summary>Types Value into the cell of the current row and commits it, as the user does.</summary>
+    Private Shared Sub TypeInto(Grid As DataGridView, Column As String, Value As String)
+        Grid.CurrentCell = Grid(Column, Grid.CurrentCell.RowIndex)
+        Grid.BeginEdit(True)
+        If TypeOf Grid.EditingControl Is ComboBox Then CType(Grid.EditingControl, ComboBox).SelectedValue = Value Else Grid.EditingControl.Text = Value
+        Grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub LeavingANewAccountWithAnEmptyOrTakenIdKeepsTheCaretWithTheMessage()
+        TestProject.Create("NewBad")
+        ServiceMasterData.dtAccounts.Rows.Add("4000", "F1", "Sales", "", "I", 0, "")
+        ServiceMasterData.UpdateAccounts()
+        My.Settings.p_UseStructureAccounts = True
+        Dim Form As New BaseStructureForm
+        Dim Tmr As Timer = Nothing
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr)
+        Try
+            Form.Show()
+            Application.DoEvents()
+            Dim Grid As DataGridView = Form.DataGridView1
+            ' a new row left untouched is dropped without a word
+            Form.tsbtnNew.PerformClick()
+            Grid.CurrentCell = Grid("AccountID", 0)
+            Assert.Equal(2, Grid.Rows.Count)
+            Form.tsbtnNew.PerformClick()
+            Dim NewRow As Integer = Grid.CurrentCell.RowIndex
+            TypeInto(Grid, "Description1", "Costs")
+            TypeInto(Grid, "AccountType", "E")
+            Grid.CurrentCell = Grid("AccountID", 0)
+            Assert.Equal({My.Resources.StructureFormMsgFieldObligatory}, Texts)
+            Assert.Equal(New Integer() {0, NewRow}, {Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex})
+            TypeInto(Grid, "AccountID", "4000")
+            Grid.CurrentCell = Grid("AccountID", 0)
+            Assert.Equal(My.Resources.StructureFormMsgAlreadyExists, Texts.Last)
+            Assert.Equal(NewRow, Grid.CurrentCell.RowIndex)
+            TypeInto(Grid, "AccountID", "5000")
+            Grid.CurrentCell = Grid("AccountID", 0)
+            Assert.Equal(2, Texts.Count)
+            ' stored as soon as the row is left, listed once
+            Dim Stored As New AccountsClass
+            Stored.Load()
+            Assert.Equal({"4000", "5000"}, Ids(Stored.dtAccounts, "AccountID"))
+            Assert.Equal(3, Grid.Rows.Count)
+        Finally
+            Tmr.Stop()
+            Form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheLastCentreLeavesNoEmptyRowBehind()
+        TestProject.Create("DelLast")
+        ServiceMasterData.dtCentres.Rows.Add("C1", "", "Head office", "Ann", "Corp", 0, "")
+        ServiceMasterData.dtCentres.Rows.Add("C2", "", "Branch", "Bob", "Corp", 0, "")
+        ServiceMasterData.UpdateCostCentres()
+        My.Settings.p_UseStructureCostCentres = True
+        Dim Form As New BaseStructureForm
+        Dim Tmr As Timer = Nothing
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr)
+        Try
+            Form.Show()
+            Form.TabControl1.SelectedIndex = 1
+            Application.DoEvents()
+            Form.DataGridView2.CurrentCell = Form.DataGridView2(0, 1)
+            Form.tsbtnDelete.PerformClick()
+            Assert.Equal({My.Resources.StructureFormMsgDeleteRows}, Texts)
+            Assert.Equal(0, Form.DataGridView2.CurrentCell.RowIndex)
+        Finally
+            Tmr.Stop()
+            Form.Close()
+        End Try
+        Dim Stored As New CentresClass
+        Stored.Load()
+        Assert.Equal({"C1"}, Ids(Stored.dtCentres, "CentreID"))
+    End Sub
+
 End Class

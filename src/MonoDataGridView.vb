@@ -1,0 +1,101 @@
+''' <summary>
+''' For Mono only: Mono's DataGridView raises no RowValidating or RowValidated, never reports the
+''' current row as dirty, and commits a row as it is left with no DataError when the data source
+''' refuses it (an empty or taken key). Here leaving a row raises RowValidating, with
+''' IsCurrentRowDirty True while the row holds uncommitted values, commits the row, reports a
+''' refusal through DataError and then raises RowValidated, as the .NET grid does. The caret and
+''' the selection stay in the row when a handler cancels. On .NET it is a plain DataGridView.
+''' </summary>
+Friend Class MonoDataGridView
+    Inherits DataGridView
+
+    Private Shared ReadOnly CellDirty As Reflection.FieldInfo = If(Type.GetType("Mono.Runtime") Is Nothing, Nothing,
+        GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance))
+    Private Shared ReadOnly ListPosition As Reflection.FieldInfo =
+        GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    ' True while Mono's own move runs: the hops it makes inside it (to the placeholder after an edit,
+    ' or following the binding position) are not the user leaving the row.
+    Private Moving As Boolean
+    ' True when a handler kept the caret in the row it was leaving.
+    Private Kept As Boolean
+
+    Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+        If CellDirty Is Nothing OrElse Moving Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        If CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex AndAlso TypeOf CurrentRow.DataBoundItem Is DataRowView AndAlso
+            (CType(CurrentRow.DataBoundItem, DataRowView).IsNew Or CType(CurrentRow.DataBoundItem, DataRowView).IsEdit) Then
+            Kept = Not LeaveRow(rowIndex)
+            If Kept Then Return False
+        End If
+        Moving = True
+        Try
+            ' Mono's grid would add the data row on entering its placeholder and commit it empty; the
+            ' row is added here instead, taking the placeholder's index. While the grid is catching up
+            ' with its list (a row taken away), the caret goes to the list's current row instead.
+            If rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso DataSource IsNot Nothing Then
+                Dim List As BindingManagerBase = BindingContext(DataSource, DataMember)
+                If List.Count = NewRowIndex Then
+                    List.AddNew()
+                Else
+                    rowIndex = List.Position
+                    If rowIndex < 0 Then columnIndex = -1
+                End If
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Finally
+            Moving = False
+        End Try
+    End Function
+
+    ''' <summary>Validates and commits the current row before the caret goes to Target; a new row
+    ''' left untouched is dropped, as the .NET grid drops its placeholder (Target follows).</summary>
+    Private Function LeaveRow(ByRef Target As Integer) As Boolean
+        Dim Left As New DataGridViewCellCancelEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex)
+        Dim Pending As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
+        Moving = True
+        Dim Ended As Boolean = Not IsCurrentCellInEditMode OrElse EndEdit()
+        Moving = False
+        If Not Ended Then Return False
+        Dim Untouched As Boolean = Pending IsNot Nothing AndAlso Pending.IsNew AndAlso
+            Pending.Row.Table.Columns.Cast(Of DataColumn).All(Function(c) Convert.ToString(Pending(c.Ordinal)) = Convert.ToString(c.DefaultValue))
+        CellDirty.SetValue(Me, Pending IsNot Nothing AndAlso (Pending.IsNew Or Pending.IsEdit) AndAlso Not Untouched)
+        OnRowValidating(Left)
+        CellDirty.SetValue(Me, False)
+        If Left.Cancel Then Return False
+        Moving = True
+        Try
+            Dim WasNew As Boolean = Pending IsNot Nothing AndAlso Pending.IsNew
+            If Untouched Then
+                ' The caret leaves first: Mono's grid keeps it on a row it takes away.
+                MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
+                Pending.CancelEdit()
+                ' Mono's list keeps its position on the last row when that is taken away, and the
+                ' grid may miss that it went, so the rows are listed afresh.
+                Dim List As CurrencyManager = BindingContext(DataSource, DataMember)
+                If List.Position >= List.Count Then ListPosition.SetValue(List, List.Count - 1)
+                List.Refresh()
+                If Target > Left.RowIndex Then Target -= 1
+            ElseIf Pending IsNot Nothing Then
+                Pending.EndEdit()
+                ' Mono's grid lists a committed new row a second time, so the rows are listed afresh.
+                If WasNew Then CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+            End If
+        Catch ex As Exception When TypeOf ex Is DataException Or TypeOf ex Is ArgumentException
+            Dim Refused As New DataGridViewDataErrorEventArgs(ex, Left.ColumnIndex, Left.RowIndex, DataGridViewDataErrorContexts.Commit)
+            OnDataError(False, Refused)
+            If Refused.Cancel Then Return False
+        Finally
+            Moving = False
+        End Try
+        OnRowValidated(New DataGridViewCellEventArgs(Left.ColumnIndex, Left.RowIndex))
+        Return True
+    End Function
+
+    Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        MyBase.OnMouseDown(e)
+        ' Mono's grid selects the clicked row even when the caret stayed behind.
+        If Kept AndAlso CurrentRow IsNot Nothing Then ClearSelection() : CurrentRow.Selected = True
+        Kept = False
+    End Sub
+
+End Class
