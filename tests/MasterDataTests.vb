@@ -150,13 +150,9 @@ Public Class MasterDataTests
             ' and picks the type
             Form.tsbtnNew.PerformClick()
             Dim NewRow As Integer = Grid.CurrentCell.RowIndex
-            For Each Entry As String() In {New String() {"AccountID", "5000"}, New String() {"Description1", "Costs"}, New String() {"AccountType", "E"}}
-                Grid.CurrentCell = Grid(Entry(0), NewRow)
-                Grid.BeginEdit(True)
-                If TypeOf Grid.EditingControl Is ComboBox Then CType(Grid.EditingControl, ComboBox).SelectedValue = Entry(1) Else Grid.EditingControl.Text = Entry(1)
-                Grid.NotifyCurrentCellDirty(True)
-                Assert.True(Grid.EndEdit())
-            Next
+            TypeInto(Grid, "AccountID", "5000")
+            TypeInto(Grid, "Description1", "Costs")
+            TypeInto(Grid, "AccountType", "E")
             Assert.Equal("Expense", Grid("AccountType", NewRow).FormattedValue)
             Grid.CurrentCell = Grid("AccountID", 0)
         Finally
