@@ -4,7 +4,7 @@
 
 Namespace BizControls
     Public Class DropDownToolStrip
-        Inherits ToolStrip
+        Inherits SectionStrip
 
         Public Class SelectedItemEventArgs
             Inherits EventArgs
@@ -24,15 +24,10 @@ Namespace BizControls
 
         Public Event SelectedItemChanged(ByRef sender As Object, ByRef e As SelectedItemEventArgs)
 
-        Friend ReadOnly Core As SectionCore
         Private ReadOnly b_MyRenderer As DropDownToolStripRenderer
 
         Public Sub New()
             MyBase.New()
-            Core = New SectionCore(Me)
-            GripStyle = ToolStripGripStyle.Hidden
-            LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
-            CanOverflow = False
             b_MyRenderer = New DropDownToolStripRenderer()
             Renderer = b_MyRenderer
         End Sub
@@ -42,9 +37,6 @@ Namespace BizControls
                 Return b_MyRenderer
             End Get
         End Property
-
-        ''' <summary>Kept for the designer; the stand-in shows and hides the list at once.</summary>
-        Public Property AnimationSpeed As Integer = 10
 
         ''' <summary>Hide the list (uncheck the header) once an item has been chosen.</summary>
         Public Property AutoCollapse As Boolean
@@ -60,49 +52,6 @@ Namespace BizControls
             End Set
         End Property
 
-        Public Property BackColorTop As Color
-            Get
-                Return Core.BackColorTop
-            End Get
-            Set(ByVal value As Color)
-                Core.BackColorTop = value
-                Invalidate()
-            End Set
-        End Property
-
-        Public Property BackColorBottom As Color
-            Get
-                Return Core.BackColorBottom
-            End Get
-            Set(ByVal value As Color)
-                Core.BackColorBottom = value
-                Invalidate()
-            End Set
-        End Property
-
-        Public Property BorderColor As Color
-            Get
-                Return Core.BorderColor
-            End Get
-            Set(ByVal value As Color)
-                Core.BorderColor = value
-                Invalidate()
-            End Set
-        End Property
-
-        Public Property BorderOffsetBottom As Integer
-            Get
-                Return Core.BorderOffsetBottom
-            End Get
-            Set(ByVal value As Integer)
-                Core.BorderOffsetBottom = value
-                Core.ApplyPadding()
-            End Set
-        End Property
-
-        ''' <summary>Kept for the designer; items keep their own BackColor.</summary>
-        Public Property UseItemBackColor As Boolean
-
         ''' <summary>Marks Item as the selected one (Checked, bold) and raises SelectedItemChanged.</summary>
         Public Sub SelectItem(ByVal Item As ToolStripItem)
             If Item Is Nothing OrElse Item.Owner IsNot Me Then Return
@@ -115,7 +64,7 @@ Namespace BizControls
         Private Sub MarkSelected(ByVal Item As ToolStripItem)
             For Each tsi As ToolStripItem In Items
                 Dim b As ToolStripButton = TryCast(tsi, ToolStripButton)
-                If b Is Nothing OrElse b Is Core.Header Then Continue For
+                If b Is Nothing OrElse b Is Header Then Continue For
                 Dim Sel As Boolean = b Is Item
                 If b.Checked <> Sel Then b.Checked = Sel
                 Dim Style As FontStyle = If(Sel, b.Font.Style Or FontStyle.Bold, b.Font.Style And Not FontStyle.Bold)
@@ -125,7 +74,7 @@ Namespace BizControls
 
         Protected Overrides Sub OnItemClicked(ByVal e As ToolStripItemClickedEventArgs)
             Dim Item As ToolStripItem = e.ClickedItem
-            If Item Is Nothing OrElse Item Is Core.Header OrElse Not TypeOf Item Is ToolStripButton Then
+            If Item Is Nothing OrElse Item Is Header OrElse Not TypeOf Item Is ToolStripButton Then
                 MyBase.OnItemClicked(e)
                 Return
             End If
@@ -135,22 +84,7 @@ Namespace BizControls
             Dim s As Object = Me
             Dim ea As New SelectedItemEventArgs(Item)
             RaiseEvent SelectedItemChanged(s, ea)
-            If AutoCollapse AndAlso Core.Header IsNot Nothing AndAlso Core.Header.Checked Then Core.Header.Checked = False
-        End Sub
-
-        Protected Overrides Sub OnItemAdded(ByVal e As ToolStripItemEventArgs)
-            MyBase.OnItemAdded(e)
-            Core.ItemsChanged()
-        End Sub
-
-        Protected Overrides Sub OnItemRemoved(ByVal e As ToolStripItemEventArgs)
-            MyBase.OnItemRemoved(e)
-            Core.ItemsChanged()
-        End Sub
-
-        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
-            MyBase.OnHandleCreated(e)
-            Core.Apply()
+            If AutoCollapse AndAlso Header IsNot Nothing AndAlso Header.Checked Then Header.Checked = False
         End Sub
     End Class
 
@@ -161,8 +95,8 @@ Namespace BizControls
         Public Property ShowColorBullets As Boolean
 
         Protected Overrides Sub OnRenderButtonBackground(ByVal e As ToolStripItemRenderEventArgs)
-            Dim Core As SectionCore = SectionCore.Of(e.ToolStrip)
-            If Core Is Nothing OrElse e.Item Is Core.Header Then
+            Dim Section As SectionStrip = TryCast(e.ToolStrip, SectionStrip)
+            If Section Is Nothing OrElse e.Item Is Section.Header Then
                 MyBase.OnRenderButtonBackground(e)
                 Return
             End If
