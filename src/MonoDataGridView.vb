@@ -22,9 +22,9 @@ Friend Class MonoDataGridView
 
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
         If CellDirty Is Nothing OrElse Moving Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
-        If CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex AndAlso TypeOf CurrentRow.DataBoundItem Is DataRowView AndAlso
-            (CType(CurrentRow.DataBoundItem, DataRowView).IsNew Or CType(CurrentRow.DataBoundItem, DataRowView).IsEdit) Then
-            Kept = Not LeaveRow(rowIndex)
+        Dim Pending As DataRowView = If(CurrentCell Is Nothing, Nothing, TryCast(CurrentRow.DataBoundItem, DataRowView))
+        If Pending IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex AndAlso (Pending.IsNew Or Pending.IsEdit) Then
+            Kept = Not LeaveRow(Pending, rowIndex)
             If Kept Then Return False
         End If
         Moving = True
@@ -47,38 +47,38 @@ Friend Class MonoDataGridView
         End Try
     End Function
 
-    ''' <summary>Validates and commits the current row before the caret goes to Target; a new row
-    ''' left untouched is dropped, as the .NET grid drops its placeholder (Target follows).</summary>
-    Private Function LeaveRow(ByRef Target As Integer) As Boolean
+    ''' <summary>Validates and commits Pending, the current row's uncommitted values, before the caret
+    ''' goes to Target; a new row left untouched is dropped, as the .NET grid drops its placeholder
+    ''' (Target follows).</summary>
+    Private Function LeaveRow(ByVal Pending As DataRowView, ByRef Target As Integer) As Boolean
         Dim Left As New DataGridViewCellCancelEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex)
-        Dim Pending As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
         Moving = True
         Dim Ended As Boolean = Not IsCurrentCellInEditMode OrElse EndEdit()
         Moving = False
         If Not Ended Then Return False
-        Dim Untouched As Boolean = Pending IsNot Nothing AndAlso Pending.IsNew AndAlso
+        Dim Untouched As Boolean = Pending.IsNew AndAlso
             Pending.Row.Table.Columns.Cast(Of DataColumn).All(Function(c) Convert.ToString(Pending(c.Ordinal)) = Convert.ToString(c.DefaultValue))
-        CellDirty.SetValue(Me, Pending IsNot Nothing AndAlso (Pending.IsNew Or Pending.IsEdit) AndAlso Not Untouched)
+        CellDirty.SetValue(Me, Not Untouched)
         OnRowValidating(Left)
         CellDirty.SetValue(Me, False)
         If Left.Cancel Then Return False
+        Dim List As CurrencyManager = BindingContext(DataSource, DataMember)
         Moving = True
         Try
-            Dim WasNew As Boolean = Pending IsNot Nothing AndAlso Pending.IsNew
             If Untouched Then
                 ' The caret leaves first: Mono's grid keeps it on a row it takes away.
                 MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
                 Pending.CancelEdit()
                 ' Mono's list keeps its position on the last row when that is taken away, and the
                 ' grid may miss that it went, so the rows are listed afresh.
-                Dim List As CurrencyManager = BindingContext(DataSource, DataMember)
                 If List.Position >= List.Count Then ListPosition.SetValue(List, List.Count - 1)
                 List.Refresh()
                 If Target > Left.RowIndex Then Target -= 1
-            ElseIf Pending IsNot Nothing Then
+            Else
+                Dim WasNew As Boolean = Pending.IsNew
                 Pending.EndEdit()
                 ' Mono's grid lists a committed new row a second time, so the rows are listed afresh.
-                If WasNew Then CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+                If WasNew Then List.Refresh()
             End If
         Catch ex As Exception When TypeOf ex Is DataException Or TypeOf ex Is ArgumentException
             Dim Refused As New DataGridViewDataErrorEventArgs(ex, Left.ColumnIndex, Left.RowIndex, DataGridViewDataErrorContexts.Commit)
