@@ -18,4 +18,18 @@ Public Class ResourcesTests
         End With
     End Sub
 
+    <Fact>
+    Public Sub PolskiInTheTermsDialogShowsPolishTermsAndTexts()
+        Dim Terms As New TermsForm
+        Try
+            Terms.ComboBoxLang.SelectedIndex = 1
+            Assert.StartsWith("Warunki licencji SolnoLix", Terms.RichTextBox1.Text)
+            Assert.Contains("zainstalować", Terms.RichTextBox1.Text)
+            Assert.Equal("Przeczytałem i akceptuję warunki licencji", Terms.CheckBoxAccept.Text)
+        Finally
+            My.Resources.Culture = Nothing
+            Terms.Dispose()
+        End Try
+    End Sub
+
 End Class
