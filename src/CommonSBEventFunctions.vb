@@ -732,6 +732,9 @@ Module CommonFunctions
 
         Dim BizMessageLoop As New WaitPanel
 
+        ' Run from a modal dialog (New project, Settings), Mono still has the other forms disabled
+        ' and ignores Close on a disabled form.
+        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
         ServiceGlobalVariables.AppTerminating = True  'this flag will STOP APPLICATION 'CloseQuery()' SUB from being called again
 
         MainWindow.Text = My.Resources.MainStatusLblAppClosing

@@ -180,6 +180,7 @@ Module DatabaseManager
 
         'Set Connection String
         ResetEntityDb()
+        MainWindow.SwitchNaviToolStrip(False)
 
     End Sub
 

@@ -76,7 +76,7 @@ Public Class SettingsForm
         If Not ActivePageCtrl Is Nothing Then
             ' If validation of the current page fails, the switch is refused and that page stays
             ' shown.
-            If Not ActivePageCtrl.Validate Then
+            If Not ActivePageCtrl.ValidateChildren Then
                 Exit Sub
             End If
         End If
@@ -154,10 +154,6 @@ Public Class SettingsForm
     End Sub
 
     'нажатие кнопок ОК и Cancel
-    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        Me.DialogResult = DialogResult.OK
-        Me.Close()
-    End Sub
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
@@ -227,6 +223,7 @@ Public Class SettingsForm
                 ' Set before closing the main window so the flag is already in place while it
                 ' closes.
                 ServiceGlobalVariables.AppRestarting = True
+                MainWindow.Enabled = True   ' Mono ignores Close on a form the modal dialog disabled.
                 MainWindow.Close()
             Else
                 If Not MainWindow.TrMan Is Nothing Then MainWindow.TrMan.TurnOn()
