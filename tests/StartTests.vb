@@ -50,6 +50,46 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ProjectClosesUnderTheModalNewProjectWizard()
+        TestProject.Create("Modal")
+        Dim W As MainWindow = TestProject.ShowMainWindow()
+        Dim Stuck As Boolean = False
+        ' Without the mend the module ignores Close and the wait never ends: the guard ends it, so the test fails instead.
+        Dim Guard As New Timer With {.Interval = 10000}
+        AddHandler Guard.Tick, Sub()
+                                   Guard.Stop() : Stuck = True : RepViewerFormIsLoaded = False
+                                   For Each F As Form In Application.OpenForms : F.Enabled = True : Next
+                               End Sub
+        Try
+            ' SetupAndOpenNewProject closes the open project from the wizard's FormClosed, the wizard still modal.
+            AnswerDialog(Of NewProjectWizard)(DialogResult.Cancel, Sub(f)
+                                                                      Guard.Start()
+                                                                      DatabaseManager.CloseEntityDb()
+                                                                  End Sub)
+            Call New NewProjectWizard().ShowDialog()
+            Assert.False(Stuck)
+            Assert.False(RepViewerFormIsLoaded)
+        Finally
+            Guard.Dispose() : AppSwitchingDb = False
+            W.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CloseProjectLeavesOnlyWhatNeedsNoProject()
+        TestProject.Create("Close")
+        Dim W As MainWindow = TestProject.ShowMainWindow()
+        Try
+            W.CloseDbToolStripMenuItem.PerformClick()
+            Assert.False(W.tsbtnMasterData.Enabled)
+            Assert.False(W.tsddbtnPeriod.Visible)
+        Finally
+            AppSwitchingDb = False
+            W.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UnhandledErrorReachesTheErrorLog()
         Dim Folder As String = TestProject.Create("Err")
         AppLog.Initialize()
