@@ -63,8 +63,8 @@ Public Class SettingsControlPublishToExcel
     End Sub
 
     ''' <summary>
-    ''' Returns False if a selected folder could not be created. The location number is still
-    ''' stored, the old path setting is kept, and everything is saved.
+    ''' Returns False if a selected folder could not be created. Its location number and path
+    ''' are not stored then; the other values are saved.
     ''' </summary>
     Public Function ApplyChanges() As Boolean
         Dim bRes As Boolean = True
@@ -79,16 +79,16 @@ Public Class SettingsControlPublishToExcel
             lblDefExcelFolder.Text = .AppDbFolder & "\" & tbSubFolder.Text.Trim(New Char() {"\"c, " "c})
             '----
             If rbCurrentProjectFolder.Checked Then
-                .OptionsExcelPublishLocation = 0
                 If CommonFunctions.CreateUserFolder(lblDefExcelFolder.Text, False, "[MyDocuments]", False, "") Then
+                    .OptionsExcelPublishLocation = 0
                     .SettingsPublishToExcelCustomSubFolder = tbSubFolder.Text.Trim(New Char() {"\"c, " "c})
                 Else
                     bRes = False
                 End If
             End If
             If rbCustomFolder.Checked Then
-                .OptionsExcelPublishLocation = 1
                 If CommonFunctions.CreateUserFolder(tbExcelFolder.Text.Trim, False, "[MyDocuments]", False, "") Then
+                    .OptionsExcelPublishLocation = 1
                     .OptionsExcelPublishCustomFolder = tbExcelFolder.Text.Trim
                 Else
                     bRes = False

@@ -69,6 +69,7 @@ Public Class SettingsTests
                                                                               End Sub)
             Assert.True(StillOpen)
             Assert.Single(Texts)
+            Assert.Equal(0, My.Settings.OptionsExcelPublishLocation)
         Finally
             W.Close()
         End Try
