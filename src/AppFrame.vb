@@ -8,23 +8,12 @@ Module AppFrame
     'Exception handlers ----------------------------------------------------------------------------
 
     Public Sub RegisterExceptionHandlers()
-        AddHandler System.Windows.Forms.Application.ThreadException, AddressOf UIThreadException
+        ' The UI thread's exceptions are the application framework's (MyApplication_UnhandledException).
         AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf AppDomainUnhandledException
     End Sub
 
     Public Sub UnregisterExceptionHandlers()
-        RemoveHandler System.Windows.Forms.Application.ThreadException, AddressOf UIThreadException
         RemoveHandler AppDomain.CurrentDomain.UnhandledException, AddressOf AppDomainUnhandledException
-    End Sub
-
-    ''' <summary>
-    ''' An exception on the UI thread: the user may continue or quit.
-    ''' </summary>
-    Private Sub UIThreadException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
-        If ReportException(e.Exception, True) <> DialogResult.Ignore Then
-            UnregisterExceptionHandlers()
-            System.Windows.Forms.Application.Exit()
-        End If
     End Sub
 
     ''' <summary>

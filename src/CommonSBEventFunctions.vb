@@ -335,7 +335,7 @@ Module CommonFunctions
     Public Function OpenExcelProcess(ByVal FilePath As String) As Boolean
 
         Try
-            Process.Start(FilePath)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & FilePath.Replace("\", "/") & """") Else Process.Start(FilePath)
             OpenExcelProcess = True
         Catch
             OpenExcelProcess = False
@@ -349,7 +349,7 @@ Module CommonFunctions
     Public Function OpenExcelProcess(ByVal FilePath As String, ByVal Sheet As String) As Boolean
 
         Try
-            Process.Start(FilePath)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & FilePath.Replace("\", "/") & """") Else Process.Start(FilePath)
             OpenExcelProcess = True
         Catch
             OpenExcelProcess = False
@@ -372,7 +372,7 @@ Module CommonFunctions
     Public Function OpenWebPageProcess(ByVal URL As String) As Boolean
 
         Try
-            Process.Start(URL)
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & URL & """") Else Process.Start(URL)
 
             OpenWebPageProcess = True
         Catch

@@ -552,7 +552,7 @@ Public Class MainWindow
     ''' </summary>
     Friend WithEvents ZoomSlider As New BizControls.ZoomSliderToolStripControlHost
 
-    Private Sub tsbtnHelp_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnHelp.Click
+    Private Sub tsbtnHelp_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnHelp.Click, OnLineHelpToolStripMenuItem.Click
         OpenWebPageProcess(My.Resources.wwwHelp)
     End Sub
 

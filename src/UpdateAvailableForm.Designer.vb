@@ -129,7 +129,7 @@ Partial Class UpdateAvailableForm
         '
         'btnLater
         '
-        Me.btnLater.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnLater.DialogResult = System.Windows.Forms.DialogResult.No
         resources.ApplyResources(Me.btnLater, "btnLater")
         Me.btnLater.Name = "btnLater"
         Me.btnLater.UseVisualStyleBackColor = True

@@ -151,7 +151,7 @@ Public Class ActualsTests
     ' ---- Publish to Excel (PublishAnyTableToExcel)
 
     <Fact>
-    Public Sub PublishedWorkbookHoldsTheGrid()
+    Public Sub PublishedWorkbookHoldsTheGridAndIsOpened()
         TestProject.Create("Publish")
         ' a grid as ActualsForm builds it: named columns bound to a table through DataPropertyName
         Dim dt As New DataTable
@@ -170,11 +170,12 @@ Public Class ActualsTests
         g.DataSource = dt
         f.Show()
         Application.DoEvents()
-        PublishAnyTableToExcel.PublishToExcel("Actuals", g, "Actuals-By period")
+        Dim Opened As String = XdgOpened(Sub() PublishAnyTableToExcel.PublishToExcel("Actuals", g, "Actuals-By period"))
         f.Close()
 
         Dim Folder As String = Path.Combine(My.Settings.AppDbFolder, My.Settings.SettingsPublishToExcelCustomSubFolder)
         Dim Written As String = Directory.GetFiles(Folder, "Actuals*.*").Single
+        Assert.Equal(Written, Opened)
         Dim wb As New GemBox.Spreadsheet.ExcelFile
         If Written.EndsWith(".xls") Then wb.LoadXls(Written) Else wb.LoadXlsx(Written, GemBox.Spreadsheet.XlsxOptions.PreserveMakeCopy)
         Dim ws As GemBox.Spreadsheet.ExcelWorksheet = wb.Worksheets("Actuals")

@@ -54,7 +54,6 @@ Public Class StartTests
         Dim Folder As String = TestProject.Create("Err")
         AppLog.Initialize()
         AppFrame.RegisterExceptionHandlers()
-        ' The application framework may report the error too, each with its own dialog.
         Dim Answers As Timer = AnswerDialog(Of FatalErrorDialog)(DialogResult.Ignore, EveryOne:=True)
         Try
             Application.OnThreadException(New InvalidOperationException("Boom 42"))
@@ -63,7 +62,8 @@ Public Class StartTests
             Answers.Stop()
             AppFrame.UnregisterExceptionHandlers()
         End Try
-        Assert.Contains(Directory.GetFiles(Path.Combine(Folder, "Errors")), Function(f) File.ReadAllText(f).Contains("Boom 42"))
+        ' one report, the application framework's: a second one kept the program running after Close
+        Assert.Single(Directory.GetFiles(Path.Combine(Folder, "Errors")).SelectMany(Function(f) File.ReadAllLines(f)), Function(l) l.Contains("Boom 42"))
     End Sub
 
     <Fact>

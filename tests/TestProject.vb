@@ -51,6 +51,25 @@ Friend Module TestProject
         Return W
     End Function
 
+    ''' <summary>Runs Act with an xdg-open of its own first on PATH and returns what it was handed ("" when nothing).</summary>
+    Friend Function XdgOpened(ByVal Act As Action) As String
+        Dim Bin As String = Path.Combine(Path.GetTempPath(), "SolnoLixXdg" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(Bin)
+        File.WriteAllText(Path.Combine(Bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > ""$0.tmp"" && mv ""$0.tmp"" ""$0.got""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(Bin, "xdg-open")).WaitForExit()
+        Dim OldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Bin & ":" & OldPath)
+        Try
+            Act()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", OldPath)
+        End Try
+        Dim Got As String = Path.Combine(Bin, "xdg-open.got")
+        Dim Until As Date = Date.Now.AddSeconds(5)
+        Do While Not File.Exists(Got) AndAlso Date.Now < Until : Threading.Thread.Sleep(100) : Loop
+        Return If(File.Exists(Got), File.ReadAllText(Got).TrimEnd, "")
+    End Function
+
 End Module
 
 ''' <summary>
