@@ -570,6 +570,12 @@ Public Class ActualsForm
         e.Cancel = False
         'We are using special error behaviour, so do Not throw exceptions.
         e.ThrowException = False
+        ' Mono's grid converts the typed text before CellValidating and reports a non-numeric
+        ' amount here, still in edit mode: it gets the message of CellValidating and is kept.
+        If DataGridView1.IsCurrentCellInEditMode AndAlso Not IsNumeric(DataGridView1.EditingControl.Text) Then
+            MsgBox(My.Resources.ActualsFormMsgNumValidError, vbExclamation, My.Application.Info.Title)
+            Exit Sub
+        End If
         ' A value that cannot be converted becomes DBNull. The index goes through DefaultView
         ' because grid rows follow the view. The toolstrip and tabs disabled in CellBeginEdit are
         ' enabled again.

@@ -168,7 +168,7 @@ Public Class ScannerForm
 
             For RowInt = 0 To PreviewGrid.Rows.Count - 1
                 ' Row headers number from 1 for the user.
-                PreviewGrid.Rows(RowInt).HeaderCell.Value = RowInt + 1
+                PreviewGrid.Rows(RowInt).HeaderCell.Value = CStr(RowInt + 1)
             Next
         End If
 

@@ -34,6 +34,35 @@ Public Class ActualsTests
         My.Settings.p_UseModuleActuals = True
     End Sub
 
+    <Fact>
+    Public Sub NonNumericAmountGetsTheMessageAndANumberAfterItIsStored()
+        EngineTests.NewEngineProject("ActualsGrid")
+        My.Settings.p_UseStructureCostCentres = False   ' the entity total is then the editable view
+        Dim F As ActualsForm = My.Forms.ActualsForm
+        F.Show()
+        Dim g As DataGridView = F.DataGridView1
+        Dim Until As Date = Date.Now.AddSeconds(15)
+        Do Until (g.DataSource IsNot Nothing AndAlso g.Enabled AndAlso g.Rows.Count > 1) OrElse Date.Now > Until
+            Application.DoEvents()
+        Loop
+        Dim Tmr As Timer = Nothing
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr)
+        Try
+            g.CurrentCell = g("2014M01", g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ActID").Value) = "4000").Index)
+            g.BeginEdit(True)
+            g.EditingControl.Text = "abc"
+            g.EndEdit()
+            Assert.Empty(StoredHFI())
+            g.EditingControl.Text = "123"
+            g.EndEdit()
+        Finally
+            Tmr.Stop()
+            F.Close()
+        End Try
+        Assert.Equal({My.Resources.ActualsFormMsgNumValidError}, Texts)
+        Assert.Equal({"2014.01 4000 [NotUsed] Cr 123"}, StoredHFI())
+    End Sub
+
     ' ---- Import from Excel (ImportFromExcelWizard("Actuals") with ImportFromExcelEngine and ImportFromXlsActualsClass)
 
     ''' <summary>

@@ -89,7 +89,8 @@ Public Class XLSyncTests
         Dim Folder As String = TestProject.Create("XLPreview")
         AddAccounts()
         WriteSheet(Path.Combine(Folder, "plan.xlsx"), 120, 80)
-        Register("...\", "plan.xlsx")
+        WriteSheet(Path.Combine(Folder, "other.xlsx"), 50, 30)
+        Register("...\", "plan.xlsx") : Register("...\", "other.xlsx")
         Dim F As ScannerForm = My.Forms.ScannerForm
         F.Show()
         Try
@@ -98,7 +99,12 @@ Public Class XLSyncTests
             Dim Shown As List(Of String) = F.DataGridView2.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToList
             Assert.Equal({Hdr(0), Hdr(3), ToPerStr(CInt(My.Settings.p_PeriodYearStart), CByte(1)), ToPerStr(CInt(My.Settings.p_PeriodYearStart), CByte(2))}, Shown)
             ' the first period column follows the header columns
-            Assert.Equal(120D, CDec(F.DataGridView2(My.Settings.OptionsScannerWbkHeaderIDs.Split(";"c).Length, 0).Value))
+            Dim Col As Integer = My.Settings.OptionsScannerWbkHeaderIDs.Split(";"c).Length
+            Assert.Equal(120D, CDec(F.DataGridView2(Col, 0).Value))
+            ' another sheet selected: its own rows, numbered in the row header
+            F.DataGridView1.ClearSelection() : F.DataGridView1.Rows(1).Selected = True
+            Assert.True(WaitFor(Function() F.DataGridView2.Rows.Count = 2 AndAlso CDec(F.DataGridView2(Col, 0).Value) = 50D))
+            Assert.Equal("2", CStr(F.DataGridView2.Rows(1).HeaderCell.Value))
         Finally
             F.Close()
         End Try

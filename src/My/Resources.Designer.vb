@@ -859,7 +859,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Looks up a localized string similar to Delete the selected template lines?.
+        '''  Looks up a localized string similar to Delete the selected template with all its lines?.
         '''</summary>
         Friend ReadOnly Property ReportsFormMsgConfirmDel() As String
             Get
