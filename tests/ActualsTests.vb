@@ -38,6 +38,7 @@ Public Class ActualsTests
     Public Sub NonNumericAmountGetsTheMessageAndANumberAfterItIsStored()
         EngineTests.NewEngineProject("ActualsGrid")
         My.Settings.p_UseStructureCostCentres = False   ' the entity total is then the editable view
+        My.Forms.ActualsForm = Nothing   ' a fresh instance, whose HFI takes this project's connection
         Dim F As ActualsForm = My.Forms.ActualsForm
         F.Show()
         Dim g As DataGridView = F.DataGridView1

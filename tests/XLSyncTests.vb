@@ -89,8 +89,8 @@ Public Class XLSyncTests
         Dim Folder As String = TestProject.Create("XLPreview")
         AddAccounts()
         WriteSheet(Path.Combine(Folder, "plan.xlsx"), 120, 80)
-        WriteSheet(Path.Combine(Folder, "other.xlsx"), 50, 30)
-        Register("...\", "plan.xlsx") : Register("...\", "other.xlsx")
+        WriteSheet(Path.Combine(Folder, "second.xlsx"), 50, 30)
+        Register("...\", "plan.xlsx") : Register("...\", "second.xlsx")
         Dim F As ScannerForm = My.Forms.ScannerForm
         F.Show()
         Try
