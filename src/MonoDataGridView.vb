@@ -19,8 +19,11 @@ Friend Class MonoDataGridView
     Private Moving As Boolean
     ' True when a handler kept the caret in the row it was leaving.
     Private Kept As Boolean
+    ' True while the row for the placeholder is being added to the list.
+    Private Adding As Boolean
 
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+        If Adding Then Return False
         If CellDirty Is Nothing OrElse Moving Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         Dim Pending As DataRowView = If(CurrentCell Is Nothing, Nothing, TryCast(CurrentRow.DataBoundItem, DataRowView))
         If Pending IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex AndAlso (Pending.IsNew Or Pending.IsEdit) Then
@@ -31,14 +34,23 @@ Friend Class MonoDataGridView
         Try
             ' Mono's grid would add the data row on entering its placeholder and commit it empty; the
             ' row is added here instead, taking the placeholder's index. While the grid is catching up
-            ' with its list (a row taken away), the caret goes to the list's current row instead.
+            ' with its list, the caret goes to the list's current row instead.
             If rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso DataSource IsNot Nothing Then
                 Dim List As BindingManagerBase = BindingContext(DataSource, DataMember)
                 If List.Count = NewRowIndex Then
-                    List.AddNew()
+                    ' In an empty list the binding moves onto the added row before the grid lists
+                    ' it; that hop would take the placeholder for the new row, so it is skipped.
+                    Adding = True
+                    Try
+                        List.AddNew()
+                    Finally
+                        Adding = False
+                    End Try
                 Else
                     rowIndex = List.Position
                     If rowIndex < 0 Then columnIndex = -1
+                    ' Rows not listed yet (a list filled afresh): the grid moves when it lists them.
+                    If rowIndex >= NewRowIndex Then Return False
                 End If
             End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -90,6 +102,14 @@ Friend Class MonoDataGridView
         OnRowValidated(New DataGridViewCellEventArgs(Left.ColumnIndex, Left.RowIndex))
         Return True
     End Function
+
+    ''' <summary>Mono's grid keeps listening to its list once disposed, and then the open grids on the
+    ''' same table miss removed rows, so it lets go of it here (an uncommitted row is not validated).</summary>
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        Moving = True
+        If disposing Then DataSource = Nothing
+        MyBase.Dispose(disposing)
+    End Sub
 
     Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
         MyBase.OnMouseDown(e)

@@ -574,6 +574,7 @@ Public Class RepViewerForm
 
     EventLockClosing = False
     QuickSearchPanel.Close()
+    QuickSearchPanel.DataGridView1.DataSource = Nothing ' Mono's grid keeps listening to its list once disposed, and then the open grids on the same table miss removed rows
 
     MainWindow.MainStatusLabel.Text = My.Resources.MainStatusLblReady
 

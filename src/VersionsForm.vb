@@ -78,6 +78,7 @@ Public Class VersionsForm
     End Sub
 
     Private Sub LibraryForm_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Me.DataGridView1.DataSource = Nothing ' Mono's grid keeps listening to its list once disposed, and then the open grids on the same table miss removed rows
         Me.Dispose()
     End Sub
 

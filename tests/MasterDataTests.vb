@@ -243,4 +243,89 @@ Public Class MasterDataTests
         Assert.Equal({"C1"}, Ids(Stored.dtCentres, "CentreID"))
     End Sub
 
+    ''' <summary>Types Value into the given cell of the current row and commits it.</summary>
+    Private Shared Sub TypeInto(Grid As DataGridView, Column As Integer, Value As String)
+        Grid.CurrentCell = Grid(Column, Grid.CurrentCell.RowIndex)
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = Value
+        Grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub NewInAnEmptyGridAddsTheFirstAndFurtherCentres()
+        TestProject.Create("EmptyCentres")
+        Dim Form As New BaseStructureForm
+        Try
+            Form.Show()
+            Form.TabControl1.SelectedIndex = 1
+            Application.DoEvents()
+            Dim Grid As DataGridView = Form.DataGridView2
+            For Each Id As String In {"C1", "C2"}
+                Form.tsbtnNew.PerformClick()
+                TypeInto(Grid, 0, Id)
+                TypeInto(Grid, 2, "Centre " & Id)
+            Next
+            Grid.CurrentCell = Grid(0, 0)
+        Finally
+            Form.Close()
+        End Try
+        Dim Stored As New CentresClass
+        Stored.Load()
+        Assert.Equal({"C1", "C2"}, Ids(Stored.dtCentres, "CentreID"))
+    End Sub
+
+    <Fact>
+    Public Sub NewAfterAnExcelImportAddsOneRowAndChangesNoOther()
+        TestProject.Create("ImportThenNew")
+        My.Settings.p_UseStructureAccounts = True
+        Dim Form As New BaseStructureForm
+        Dim Tmr As Timer = Nothing
+        AnswerMessageBoxes(Tmr)
+        Try
+            Form.Show()
+            Application.DoEvents()
+            Dim FilePath As String = TestProject.Workbook("accounts.xlsx", {"Account ID", "FSI", "Description 1", "Description 2", "Account type"},
+                                                          {"4000", "F1", "Sales", "", "I"}, {"5000", "F2", "Costs", "", "E"})
+            Dim Engine As ImportFromExcelEngine = Prefetch("Accounts", FilePath, My.Settings.ImportExportAccountsFieldNames,
+                                                           My.Settings.ImportExportAccountsFieldsRequired, My.Resources.ImportExportAccountsDefHeaders)
+            Assert.True(Engine.PrefetchTable())
+            Assert.True(Engine.PersistInDB())
+            Engine.frm.Close()
+            Dim Grid As DataGridView = Form.DataGridView1
+            Assert.Equal(2, Grid.NewRowIndex)
+            Form.tsbtnNew.PerformClick()
+            Assert.Equal(2, Grid.CurrentCell.RowIndex)
+            TypeInto(Grid, 0, "6000")
+            Assert.Equal({"4000", "5000", "6000", ""}, Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value)))
+        Finally
+            Tmr.Stop()
+            Form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeletedRowLeavesNoBlankRowWhenMasterDataIsOpenedAgain()
+        TestProject.Create("DelReopen")
+        ServiceMasterData.dtCentres.Rows.Add("C1", "", "Head office", "Ann", "Corp", 0, "")
+        ServiceMasterData.dtCentres.Rows.Add("C2", "", "Branch", "Bob", "Corp", 0, "")
+        ServiceMasterData.UpdateCostCentres()
+        Dim Form As New BaseStructureForm
+        Form.Show()
+        Form.Close()
+        Form = New BaseStructureForm
+        Dim Tmr As Timer = Nothing
+        AnswerMessageBoxes(Tmr)
+        Try
+            Form.Show()
+            Form.TabControl1.SelectedIndex = 1
+            Application.DoEvents()
+            Form.DataGridView2.CurrentCell = Form.DataGridView2(0, 0)
+            Form.tsbtnDelete.PerformClick()
+            Assert.Equal({"C2", ""}, Form.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value)))
+        Finally
+            Tmr.Stop()
+            Form.Close()
+        End Try
+    End Sub
+
 End Class

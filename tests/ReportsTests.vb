@@ -215,4 +215,23 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DeletedViewLeavesNoBlankRowInTheListOfAReopenedModule()
+        NewReportProject("RepDelList")
+        ShowViewer()
+        CloseViewer()
+        ShowViewer()
+        Try
+            Dim View As RepViewDocker = NewView(Viewer.ParamsPanelCtrl.tsbtnSimple)
+            Viewer.RepViewerTopPanel.tsbtnSave.PerformClick()
+            Dim List As DataGridView = Viewer.QuickSearchPanel.DataGridView1
+            Assert.Equal({View.RepViewID}, List.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("RepViewID").Value)))
+            Viewer.RepViewerTopPanel.tsbtnDelView.PerformClick()
+            Assert.Equal(0, List.Rows.Count)
+            Viewer.QuickSearchPanel.SelectView("")
+        Finally
+            CloseViewer()
+        End Try
+    End Sub
+
 End Class

@@ -63,4 +63,36 @@ Public Class VersionsTests
         Form.Close()
     End Sub
 
+    <Fact>
+    Public Sub RemovedVersionLeavesNoBlankRowWhenVersionsIsOpenedAgain()
+        EngineTests.NewEngineProject("VersionsRemove")
+        My.Forms.VersionsForm.Show()
+        My.Forms.VersionsForm.Close()
+        Dim Form As VersionsForm = My.Forms.VersionsForm
+        Form.Show()
+        For Each v As String In {"A", "B"}
+            AnswerDialog(Of VersionsAddPlanDialog)(DialogResult.OK, Sub(d)
+                                                                        d.tbPlanID.Text = v
+                                                                        d.tbPlanDescr.Text = v
+                                                                        d.btnOK.PerformClick()
+                                                                    End Sub)
+            Form.tsbtnNew.PerformClick()
+        Next
+        Dim Tmr As Timer = Nothing
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr, DialogResult.Yes)
+        Dim Shown As Func(Of String) = Function() String.Join(",", From r As DataGridViewRow In Form.DataGridView1.Rows Select Convert.ToString(r.Cells("PlanID").Value))
+        Try
+            Form.DataGridView1.Rows(0).Selected = True
+            Form.tsbtnDelete.PerformClick()
+            Assert.Equal("B", Shown())
+            Form.DataGridView1.Rows(0).Selected = True
+            Form.tsbtnDelete.PerformClick()
+            Assert.Equal("", Shown())
+            Assert.Equal({My.Resources.LibraryFormMsgRemove, My.Resources.LibraryFormMsgRemove}, Texts)
+        Finally
+            Tmr.Stop()
+            Form.Close()
+        End Try
+    End Sub
+
 End Class

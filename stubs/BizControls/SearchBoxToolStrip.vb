@@ -169,7 +169,8 @@ Namespace BizControls
 
         ''' <summary>The box takes all the width the clear button leaves.</summary>
         Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
-            If Not InLayout AndAlso b_SearchBox IsNot Nothing AndAlso ClearButton IsNot Nothing Then
+            ' Not while it is disposed: a disposed box has no font left to measure.
+            If Not InLayout AndAlso Not IsDisposed AndAlso Not Disposing AndAlso b_SearchBox IsNot Nothing AndAlso ClearButton IsNot Nothing AndAlso Not b_SearchBox.TextBox.IsDisposed Then
                 InLayout = True
                 Try
                     Dim W As Integer = DisplayRectangle.Width - b_SearchBox.Margin.Horizontal - ClearButton.Width - ClearButton.Margin.Horizontal
