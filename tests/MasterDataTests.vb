@@ -223,7 +223,11 @@ Public Class MasterDataTests
         ServiceMasterData.dtCentres.Rows.Add("C2", "", "Branch", "Bob", "Corp", 0, "")
         ServiceMasterData.UpdateCostCentres()
         My.Settings.p_UseStructureCostCentres = True
+        ' Master data opened and closed once before
         Dim Form As New BaseStructureForm
+        Form.Show()
+        Form.Close()
+        Form = New BaseStructureForm
         Dim Tmr As Timer = Nothing
         Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr)
         Try
@@ -234,6 +238,7 @@ Public Class MasterDataTests
             Form.tsbtnDelete.PerformClick()
             Assert.Equal({My.Resources.StructureFormMsgDeleteRows}, Texts)
             Assert.Equal(0, Form.DataGridView2.CurrentCell.RowIndex)
+            Assert.Equal({"C1", ""}, Form.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value)))
         Finally
             Tmr.Stop()
             Form.Close()
@@ -297,31 +302,6 @@ Public Class MasterDataTests
             Assert.Equal(2, Grid.CurrentCell.RowIndex)
             TypeInto(Grid, 0, "6000")
             Assert.Equal({"4000", "5000", "6000", ""}, Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value)))
-        Finally
-            Tmr.Stop()
-            Form.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub DeletedRowLeavesNoBlankRowWhenMasterDataIsOpenedAgain()
-        TestProject.Create("DelReopen")
-        ServiceMasterData.dtCentres.Rows.Add("C1", "", "Head office", "Ann", "Corp", 0, "")
-        ServiceMasterData.dtCentres.Rows.Add("C2", "", "Branch", "Bob", "Corp", 0, "")
-        ServiceMasterData.UpdateCostCentres()
-        Dim Form As New BaseStructureForm
-        Form.Show()
-        Form.Close()
-        Form = New BaseStructureForm
-        Dim Tmr As Timer = Nothing
-        AnswerMessageBoxes(Tmr)
-        Try
-            Form.Show()
-            Form.TabControl1.SelectedIndex = 1
-            Application.DoEvents()
-            Form.DataGridView2.CurrentCell = Form.DataGridView2(0, 0)
-            Form.tsbtnDelete.PerformClick()
-            Assert.Equal({"C2", ""}, Form.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value)))
         Finally
             Tmr.Stop()
             Form.Close()
