@@ -328,6 +328,12 @@ Module CommonFunctions
 
     End Function
 
+    ''' <summary>Hands a file or web address to its shell-associated program; under Mono, which
+    ''' starts no document itself, to xdg-open.</summary>
+    Private Sub ShellOpen(ByVal Target As String)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & Target.Replace("\", "/") & """") Else Process.Start(Target)
+    End Sub
+
     ''' <summary>
     ''' Opens the file with its shell-associated program. Any exception is swallowed and reported
     ''' only as False.
@@ -335,7 +341,7 @@ Module CommonFunctions
     Public Function OpenExcelProcess(ByVal FilePath As String) As Boolean
 
         Try
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & FilePath.Replace("\", "/") & """") Else Process.Start(FilePath)
+            ShellOpen(FilePath)
             OpenExcelProcess = True
         Catch
             OpenExcelProcess = False
@@ -349,7 +355,7 @@ Module CommonFunctions
     Public Function OpenExcelProcess(ByVal FilePath As String, ByVal Sheet As String) As Boolean
 
         Try
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & FilePath.Replace("\", "/") & """") Else Process.Start(FilePath)
+            ShellOpen(FilePath)
             OpenExcelProcess = True
         Catch
             OpenExcelProcess = False
@@ -372,7 +378,7 @@ Module CommonFunctions
     Public Function OpenWebPageProcess(ByVal URL As String) As Boolean
 
         Try
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", """" & URL & """") Else Process.Start(URL)
+            ShellOpen(URL)
 
             OpenWebPageProcess = True
         Catch
