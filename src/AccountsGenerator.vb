@@ -45,7 +45,7 @@ Friend Class AccountsGenerator
 
                     ' Find searches the primary key, so a repeated FSI adds no second account and
                     ' the first template line wins.
-                    AccountsRecord = ServiceMasterData.dtAccounts.Rows.Find(SFRow.FSI)
+                    AccountsRecord = ServiceMasterData.dtAccounts.Rows.Find(Trim(SFRow.FSI.ToString))
 
                     If AccountsRecord Is Nothing Then
                         AccountsRecord = ServiceMasterData.dtAccounts.NewAccountsRow
