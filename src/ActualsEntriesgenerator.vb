@@ -221,7 +221,7 @@ Public Class ActualsEntriesGenerator
                 ' Scales pass and cost centre progress into 29..99. With one pass and four
                 ' centres, after the second centre (j=1) the value is (0 + 2/4) * 70 + 30 - 1 =
                 ' 64.
-                MainWindow.MainProgressBar.Value = (pass / (lastPass + 1) + (j + 1) / (csl + 1) / (lastPass + 1)) * 70 + 30 - 1
+                bw.ReportProgress((pass / (lastPass + 1) + (j + 1) / (csl + 1) / (lastPass + 1)) * 70 + 30 - 1, 1)
                 If bw.CancellationPending Then Exit For
             Next
             If bw.CancellationPending Then Exit Sub
