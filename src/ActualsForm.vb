@@ -454,10 +454,10 @@ Public Class ActualsForm
                 For w As Integer = 0 To dtCC.Rows.Count - 1
                     ' The column name is the CentreID itself. The worker finds the column by the
                     ' HFI CentreID, and an edit saves the header back as the CentreID.
-                    DataGridView1.Columns.Add(dtCC(w).Item("CentreID").ToString, dtCC(w).Item("CentreID").ToString)
-                    BwArgs.dtX.Columns.Add(dtCC(w).Item("CentreID").ToString, Type.GetType("System.Decimal"))
-                    BwArgs.dtX.Columns(dtCC(w).Item("CentreID").ToString).AllowDBNull = True
-                    DataGridView1.Columns(dtCC(w).Item("CentreID").ToString).DataPropertyName = dtCC(w).Item("CentreID").ToString
+                    DataGridView1.Columns.Add(dtCC.Rows(w).Item("CentreID").ToString, dtCC.Rows(w).Item("CentreID").ToString)
+                    BwArgs.dtX.Columns.Add(dtCC.Rows(w).Item("CentreID").ToString, Type.GetType("System.Decimal"))
+                    BwArgs.dtX.Columns(dtCC.Rows(w).Item("CentreID").ToString).AllowDBNull = True
+                    DataGridView1.Columns(dtCC.Rows(w).Item("CentreID").ToString).DataPropertyName = dtCC.Rows(w).Item("CentreID").ToString
                 Next w
             End If
         Else
@@ -983,7 +983,7 @@ Public Class ActualsForm
                             .PeriodDec = CommonFunctions.ToPerDec(ColHdr)
 
                             If My.Settings.p_UseStructureCostCentres = True Then
-                                .CentreID = tsComboBoxCC.ComboBox.SelectedValue.ToString
+                                .CentreID = ccstr
                             Else
                                 .CentreID = CentreNotUsedTag
                             End If
@@ -1107,6 +1107,7 @@ Public Class ActualsForm
         If EventLock2 Then Exit Sub
 
         ' Dont reload in this case... do just filtering
+        If IsBusy Then Exit Sub
 
         'Apply Filters to dtX
         '--------------------
@@ -1150,6 +1151,7 @@ Public Class ActualsForm
     Private Sub tsComboBoxFSI_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tsComboBoxFSI2.SelectedIndexChanged, tsComboBoxFSI1.SelectedIndexChanged
         '================================================================================================
         'Only Applying Filters... so a reload is not necessary
+        If IsBusy Then Exit Sub
 
         'Apply Filters to dtX
         '--------------------
