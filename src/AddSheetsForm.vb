@@ -202,11 +202,11 @@ Public Class AddSheetsForm
 
     Private Sub TreeView1_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterCheck
         ' Programmatic changes arrive with TreeViewAction.Unknown and are ignored, so only user
-        ' clicks apply the rules. The timer applies them again to the same node one second later
-        ' (Interval set in Load).
+        ' clicks apply the rules. The timer applies them again one second later to the same node,
+        ' or to a grey sheet of a workbook kept checked (Interval set in Load).
         If e.Action <> TreeViewAction.Unknown AndAlso Not CheckEventLock Then
-            SetCheckBoxes(e.Node)
             LastCheckedNode = e.Node
+            SetCheckBoxes(e.Node)
             tmr.Start()
         End If
     End Sub
@@ -218,14 +218,16 @@ Public Class AddSheetsForm
     Private Sub SetCheckBoxes(ByVal n As TreeNode)
         CheckEventLock = True
         If n.Level = 0 AndAlso n.Nodes.Count > 0 Then
+            Dim wanted As Boolean = n.Checked
             For Each c As TreeNode In n.Nodes
                 If c.ForeColor = ColorUnavailable Then
                     n.Checked = True
+                    If Not wanted Then LastCheckedNode = c
                     Exit For
                 End If
             Next
             For Each c As TreeNode In n.Nodes
-                c.Checked = n.Checked
+                c.Checked = wanted OrElse c.ForeColor = ColorUnavailable
             Next
         ElseIf n.Level = 1 Then
             If n.ForeColor = ColorUnavailable Then
