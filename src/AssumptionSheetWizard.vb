@@ -961,9 +961,9 @@ Public Class AssumptionSheetWizard
                     xlFolder = fi.DirectoryName
                     xlFileName = fi.Name
 
-                    ' Extension checks are case-sensitive: ".XLS" is not treated as XLS, and an
-                    ' existing ".XLSX" falls to the invalid-workbook branch.
-                    If fi.Extension = ".xls" Then
+                    ' Extension checks ignore case: ".XLS" is treated as XLS, and an existing
+                    ' ".XLSX" loads like ".xlsx".
+                    If fi.Extension.ToLowerInvariant() = ".xls" Then
                         IsXLS = True
                     Else
                         IsXLS = False
@@ -978,9 +978,9 @@ Public Class AssumptionSheetWizard
                     If fi.Exists Then
                         ' Load
                         Try
-                            If fi.Extension = ".xls" Then
+                            If fi.Extension.ToLowerInvariant() = ".xls" Then
                                 xlFile = ExcelFile.Load(fi.FullName, LoadOptions.XlsDefault)
-                            ElseIf fi.Extension = ".xlsx" OrElse fi.Extension = ".xlsm" Then
+                            ElseIf fi.Extension.ToLowerInvariant() = ".xlsx" OrElse fi.Extension.ToLowerInvariant() = ".xlsm" Then
                                 xlFile = ExcelFile.Load(fi.FullName, LoadOptions.XlsxDefault)
                             Else
                                 MsgBox(String.Format("The file {0} is not a valid Excel workbook!", fi.Name))
