@@ -280,7 +280,7 @@ Public Class BaseStructureForm
             tsTextBoxFind.Text = tsTextBoxFindTag
             CurBinding.RemoveFilter()
             With CurGridView
-                If .NewRowIndex > 0 Then .CancelEdit()
+                If .NewRowIndex >= 0 Then .CancelEdit()
             End With
         End If
     End Sub
@@ -406,6 +406,7 @@ Public Class BaseStructureForm
                         ' removed.
                         If inx < CurGridView.NewRowIndex And inx < CurBinding.Count Then
                             CurBinding.RemoveAt(inx)
+                            EntriesNeeded = True
                         End If
                     Next
                     CurBinding.EndEdit()

@@ -228,6 +228,7 @@ Public Class MasterDataTests
         Form.Show()
         Form.Close()
         Form = New BaseStructureForm
+        ServiceGlobalVariables.ExecRqTrRecalcAll = False
         Dim Tmr As Timer = Nothing
         Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr)
         Try
@@ -246,6 +247,8 @@ Public Class MasterDataTests
         Dim Stored As New CentresClass
         Stored.Load()
         Assert.Equal({"C1"}, Ids(Stored.dtCentres, "CentreID"))
+        ' the deleted centre's entries go with a full recalculation
+        Assert.True(ServiceGlobalVariables.ExecRqTrRecalcAll)
     End Sub
 
     ''' <summary>Types Value into the given cell of the current row and commits it.</summary>
