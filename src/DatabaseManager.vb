@@ -40,8 +40,13 @@ Module DatabaseManager
                 If IO.File.Exists(AppLibFilePath) And IO.File.Exists(AppLibLibFilePath) Then
                     ' Existing files are overwritten; the dialog has already asked the user to
                     ' confirm this for the main file.
-                    IO.File.Copy(AppLibFilePath, .FileName, True)
-                    IO.File.Copy(AppLibLibFilePath, FI.DirectoryName & "\" & FI.Name.Split(".")(0) & ".bcl", True)
+                    Try
+                        IO.File.Copy(AppLibFilePath, .FileName, True)
+                        IO.File.Copy(AppLibLibFilePath, FI.DirectoryName & "\" & FI.Name.Split(".")(0) & ".bcl", True)
+                    Catch ex As Exception
+                        MsgBox("Could not create Project files. Access to target folder location has been denied.", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+                        Exit Sub
+                    End Try
 
                     'Change to the new File
                     SwitchDatabase(.FileName)
@@ -253,8 +258,12 @@ Module DatabaseManager
                 ' main and library files together.
                 If IO.File.Exists(AppDbFilePath) And IO.File.Exists(AppLibFilePath) Then
 
-                    IO.File.Copy(AppDbFilePath, .FileName, True)
-                    IO.File.Copy(AppLibFilePath, FI.DirectoryName & "\" & FI.Name.Split(".")(0) & ".bcl", True)
+                    Try
+                        IO.File.Copy(AppDbFilePath, .FileName, True)
+                        IO.File.Copy(AppLibFilePath, FI.DirectoryName & "\" & FI.Name.Split(".")(0) & ".bcl", True)
+                    Catch ex As Exception
+                        MsgBox("Could not create backup files. Access to target folder location has been denied.", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+                    End Try
 
                 End If
 
