@@ -18,7 +18,5 @@ Public Class FoldersPanelControl
 
     Private Sub FoldersPanelControl_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        MsgBox("test")
-
     End Sub
 End Class
