@@ -49,6 +49,7 @@ Partial Public Class HeadersSetupForm : Inherits System.Windows.Forms.Form
         TableFieldsMax = UBound(TableFields) + 1
         '
         'Finally, ask user for the needed configuration and return the result
+        TableCustomHeadersOutputSet = TableCustomHeadersSet
         Dim Result = Me.ShowDialog
         If Result = Windows.Forms.DialogResult.OK Then
             ' The ByRef argument is overwritten only on OK. Cancel leaves the caller's string
