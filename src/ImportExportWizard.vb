@@ -140,8 +140,6 @@ Partial Public Class ImportExportWizard
         ' restore all five items.
         CheckedListBox1.Items.CopyTo(CheckedListBoxItems, 0)
 
-        UpdateControls()
-
         ' Only applies when the caller gave no module. A toolbar item not listed leaves it at
         ' -1.
         If ModuleIndex = -1 Then
@@ -155,6 +153,8 @@ Partial Public Class ImportExportWizard
             End Select
 
         End If
+
+        UpdateControls()
     End Sub
 
     ''' <summary>
@@ -503,6 +503,7 @@ Partial Public Class ImportExportWizard
         ' file and from the system data table
 
         Dim TempHeader As String
+        Dim HeaderOK As Boolean = True
 
         Select Case ModuleIndex
 
@@ -565,11 +566,12 @@ Partial Public Class ImportExportWizard
                             ' The detect-encoding flag lets a byte order mark choose the
                             ' encoding. The separator string is passed where a Char is
                             ' expected. An empty file makes ReadLine return Nothing, so Split
-                            ' throws, the error is logged, and FileHeaders keeps its previous
-                            ' value.
+                            ' throws, the error is logged, and FileHeaders is emptied.
                             FileHeaders = SR.ReadLine().Split(TextBoxSepChr.Text)
                         Catch ex As Exception 'catch any file structure problem record, abort if found
                             TextBoxLog.Text &= "Error: Inappropriate file structure at header line" & vbCrLf
+                            FileHeaders = {}
+                            HeaderOK = False
                         End Try
 
                         ' Runs whether or not the read succeeded. Any failure while closing is
@@ -634,7 +636,7 @@ Partial Public Class ImportExportWizard
 
         End Select
 
-        Return True
+        Return HeaderOK
 
     End Function
 
@@ -661,7 +663,6 @@ Partial Public Class ImportExportWizard
                 'retrieve the mapping in the proper order to the array that will be passed to the engine.
                 'a value of -1 in MappingArray at a position indicates that there is no corresponding
                 'value in the text file line processed.
-                If UBound(FileHeaders) > -1 Then
                     For TableFldIndex As Integer = 0 To UBound(TableFields)
                         Dim SelectedIndex As Integer = -1
 
@@ -683,8 +684,6 @@ Partial Public Class ImportExportWizard
                         End If
 
                     Next
-
-                End If
 
             Case 1
                 ' For export, entry k is the TableHeaders index of the k-th listed field, so
