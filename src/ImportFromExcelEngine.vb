@@ -70,10 +70,10 @@ Public Class ImportFromExcelEngine
         Try
             'Load source file with GemBox component
             fInfo = New System.IO.FileInfo(xlFilePath)
-            ' Only these exact lower-case extensions are loaded.
-            If fInfo.Extension = ".xls" Then
+            ' Only these extensions are loaded, ignoring case.
+            If fInfo.Extension.ToLower = ".xls" Then
                 WbkFile.LoadXls(xlFilePath)
-            ElseIf fInfo.Extension = ".xlsx" Or fInfo.Extension = ".xlsm" Then
+            ElseIf fInfo.Extension.ToLower = ".xlsx" Or fInfo.Extension.ToLower = ".xlsm" Then
                 WbkFile.LoadXlsx(xlFilePath, XlsxOptions.PreserveMakeCopy)
             End If
         Catch
@@ -471,7 +471,7 @@ Public Class ImportFromExcelEngine
         yy = Val(sYY)
         ix = Val(sIx)
         If yy < 2000 Or yy > 2099 Then Return -1
-        If ix > 12 Or (ix > 4 And SepChr.ToString.ToLower = "q") Then Return -1
+        If ix < 1 Or ix > 12 Or (ix > 4 And SepChr.ToString.ToLower = "q") Then Return -1
         FinYr = ToFinYr(yy, ix, "", 0)
         If FinYr < My.Settings.p_PeriodYearStart Or FinYr > My.Settings.p_PeriodYearEnd Then
             Return -1
@@ -497,7 +497,7 @@ Public Class ImportFromExcelEngine
         If yy < 2000 Or yy > 2099 Then Return ""
         ' This reverses ToPeriodDec: 2014.03 gives ix 3.
         ix = Convert.ToByte((PeriodDec - yy) * 100)
-        If ix > 12 Or (ix > 4 And SepChr.ToString.ToLower = "q") Then Return ""
+        If ix < 1 Or ix > 12 Or (ix > 4 And SepChr.ToString.ToLower = "q") Then Return ""
         FinYr = ToFinYr(yy, ix, "", 0)
         If FinYr < My.Settings.p_PeriodYearStart Or FinYr > My.Settings.p_PeriodYearEnd Then
             Return ""

@@ -128,10 +128,14 @@ Public Class ActualsTests
             {"2014M01", "4000", "CC1", Nothing, "C", 100.0},
             {"2014M02", "4000", "CC1", Nothing, "C", "abc"},
             {"2014M03", "9999", "CC1", Nothing, "C", 120.0})
+        Dim Xls00 As String = TestProject.Workbook("bad00.xls",
+            {"Period", "Account ID", "Centre ID", "Project ID", "Credit", "Amount"},
+            {"2014M00", "4000", "CC1", Nothing, "C", 130.0})
         Dim Hdrs As String = ""
         Dim Issues As List(Of String) = RunWizard(False, Hdrs, Xls, 0, Nothing)
-        ' the text amount is read as 0 with a warning; the unknown account is an error that blocks the import
+        ' the text amount is read as 0 with a warning; the unknown account and a period 00 are errors that block the import
         Assert.StartsWith("NumberExpected@F3|AcctNotValid@B4", Issues(0))
+        Assert.StartsWith("PeriodNotValid@A2", RunWizard(False, Hdrs, Xls00, 0, Nothing)(0))
         Assert.Empty(StoredHFI())
     End Sub
 
