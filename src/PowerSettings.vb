@@ -23,8 +23,10 @@ Public Class PowerSettings
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        ' Strips spaces and backslashes from both ends, so " C:\Data\ " is stored as "C:\Data".
-        tbDebugDataFolder.Text = tbDebugDataFolder.Text.Trim(New Char() {" "c, "\"c})
+        ' Strips spaces from both ends and trailing backslashes, so " C:\Data\ " is stored as "C:\Data".
+        ' A drive root keeps its backslash.
+        tbDebugDataFolder.Text = tbDebugDataFolder.Text.Trim(" "c).TrimEnd("\"c)
+        If tbDebugDataFolder.Text.EndsWith(":") Then tbDebugDataFolder.Text &= "\"
 
         With My.Settings
             ' Only saved when not network deployed; the deployment data directory is never written
