@@ -51,6 +51,7 @@ Module PublishAnyTableToExcel
             Threading.Thread.Sleep(200)
         Catch ex As Exception
             MsgBox(My.Resources.CreateInExcelMsgFileSaveProblem, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Exit Sub
         End Try
         OpenExcelProcess(FilePath)
     End Sub
