@@ -26,7 +26,7 @@ Module PublishLocation
                     If Not CreateUserFolder(FolderPath, False, "[MyDocuments]", False, "") Then Return ""
                 Case 1
                     If .OptionsExcelPublishCustomFolder = "" Then .OptionsExcelPublishCustomFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                    FolderPath = .OptionsExcelPublishCustomFolder.Trim("\ ")
+                    FolderPath = .OptionsExcelPublishCustomFolder.TrimEnd("\ ".ToCharArray()).TrimStart(" "c)
                     If Not CreateUserFolder(FolderPath, False, "[MyDocuments]", False, "") Then Return ""
                 ' The chosen name is returned as is. Versioning is skipped and the dialog itself
                 ' confirms overwrites.
@@ -42,13 +42,15 @@ Module PublishLocation
                         .AddExtension = True
                         .ValidateNames = True
                     End With
-                    If sdlg.ShowDialog(MainWindow) = DialogResult.OK Then
-                        Dim NewFn As New IO.FileInfo(sdlg.FileName)
-                        Ext = NewFn.Extension
-                        Return sdlg.FileName
-                    Else
-                        Return ""
-                    End If
+                    Using sdlg
+                        If sdlg.ShowDialog(MainWindow) = DialogResult.OK Then
+                            Dim NewFn As New IO.FileInfo(sdlg.FileName)
+                            Ext = NewFn.Extension
+                            Return sdlg.FileName
+                        Else
+                            Return ""
+                        End If
+                    End Using
                 Case Else
             End Select
 
