@@ -201,7 +201,7 @@ Module PublishUniViewToExcel
                             End With 'aSheetWb.Cells(iWbLastRow + jWb, 1 + iWbLastCol)
                         End If
 
-                        If CInt(dtSource(jDg).Item("LineFunction")) = 3 Then
+                        If Not CBool(dtSource(jDg).Item("Hidden")) And CInt(dtSource(jDg).Item("LineFunction")) = 3 Then
                             jWb += 1 'increase row number in Excel by 1
 
                             With aSheetWb.Cells(iWbLastRow + jWb, 1 + iWbLastCol)
@@ -303,6 +303,7 @@ Module PublishUniViewToExcel
 
             Catch ex As System.Exception
                 MsgBox(My.Resources.CreateInExcelMsgFileSaveProblem, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+                Exit Sub
             End Try
 
             CommonFunctions.OpenExcelProcess(ExcelFilePath)
