@@ -97,7 +97,7 @@ Public Class RepTemplatesSelector
         Select Case e.ColumnIndex
             Case RepTempIcon.Index
                 ' Style A and T get their own icon; any other value shows the unspecified icon.
-                Select Case CStr(Row.Cells(RepTempStyle.Name).Value)
+                Select Case Convert.ToString(Row.Cells(RepTempStyle.Name).Value)
                     Case "A"
                         e.Value = IconAnglo.Image
                     Case "T"
