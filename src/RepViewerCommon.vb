@@ -116,11 +116,13 @@ Module RepViewerCommon
             If Not IsRepTempIDValid Or Not IsSavedPlan1Valid Or Not IsSavedPlan2Valid Or Not IsCCValid Or Not IsScenValid Then
                 .ErrorTxt = "!"
                 .IntegrityYN = False
+            Else
+                .ErrorTxt = "OK"
+                .IntegrityYN = True
             End If
 
-            ' Returns the stored IntegrityYN, not just this run's checks. Nothing here sets it
-            ' back to True, so a view already flagged stays invalid even when its links resolve
-            ' again.
+            ' Returns the stored IntegrityYN, which this run's checks set or clear, so a view
+            ' already flagged becomes valid again once its links resolve.
             ValidateViewRow = .IntegrityYN
 
             ' Saves on every call, even when nothing changed, without reloading. A failed save

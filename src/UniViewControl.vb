@@ -133,6 +133,8 @@ Partial Public Class UniViewControl
         If (RepViewerCommon.ValidateViewRow(ReportViewID, ViewRowExists, IsRepTempIDValid, IsSavedPlan1Valid, IsSavedPlan2Valid, IsCCValid, IsScenValid)) Then
             Panel1.Visible = False
             DataGridView1.Visible = True
+            IntegrityYN = True
+            ErrorTxt = "OK"
         Else ' View need attention
 
             ' One message is appended per invalid reference. Both saved plans use entry 3.
@@ -147,7 +149,7 @@ Partial Public Class UniViewControl
             IntegrityYN = False
         End If
 
-        ' IntegrityYN comes from the view row or is cleared above when validation fails.
+        ' IntegrityYN is set above from this run's validation.
         If ParamsOK = False OrElse IntegrityYN = False Then
             OwnerViewDocker.State = RepViewDocker.StateEnum.StateError
             Exit Sub

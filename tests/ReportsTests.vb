@@ -123,6 +123,19 @@ Public Class ReportsTests
             Assert.Equal(RepViewDocker.StateEnum.StateEdit, Docker.State)
             Viewer.ParamsPanelCtrl.SwitchParamsChangedStatus(False)
             Assert.Equal(RepViewDocker.StateEnum.StateOK, Docker.State)
+
+            ' a view whose template went missing is flagged, and computes again once the template is back
+            Dim PL As DataRow = ServiceMasterData.dtRepTemplates.Rows.Find("PL")
+            Dim Values As Object() = PL.ItemArray
+            ServiceMasterData.dtRepTemplates.Rows.Remove(PL)
+            Docker.NeedsReset = True
+            WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateError)
+            Assert.Equal(RepViewDocker.StateEnum.StateError, Docker.State)
+            ServiceMasterData.dtRepTemplates.Rows.Add(Values)
+            Docker.NeedsReset = True
+            WaitFor(Function() Docker.State = RepViewDocker.StateEnum.StateOK)
+            Assert.Equal(RepViewDocker.StateEnum.StateOK, Docker.State)
+            Assert.Equal(175D, LineValue(Docker, "1", "2014"))
         Finally
             CloseViewer()
         End Try
