@@ -334,7 +334,7 @@ Public Class RepViewerForm
   Public Function CreateNewTab(ByVal RepViewID As String, Optional ByVal Color As Color = Nothing,
                                 Optional ByVal Activate As Boolean = True) As Boolean
     If RepViewID = "" Then Return False
-    If Tabs.Count <= My.Settings.RepViewerMaxTabs Then
+    If Tabs.Count < My.Settings.RepViewerMaxTabs Then
       Dim NewTabIndex As Integer = Tabs.AddNewTab(RepViewID, "", Color, False)
       Tabs.Items(NewTabIndex).ImageScaling = ToolStripItemImageScaling.None
       ' The tab's Name is the docker's index in RVD. The array grows to that index, so closed tabs
@@ -518,7 +518,7 @@ Public Class RepViewerForm
       EventLockClosing = True
 
       'Cancel Traffic Manager
-      MainWindow.TrMan.TurnOff()
+      If MainWindow.TrMan IsNot Nothing Then MainWindow.TrMan.TurnOff()
 
       'Save active tab for initialization
       If Tabs.ActiveTab IsNot Nothing Then My.Settings.RepViewerSelRepViewID = RVD(GetActiveTabDockID).RepViewID
@@ -721,7 +721,7 @@ Public Class RepViewerForm
     Dim IsValid As Boolean = True
 
     If Tabs.ActiveTab Is Nothing Then Return False
-    NewRepViewID = TabEditBox.Text
+    NewRepViewID = Trim(TabEditBox.Text)
 
     If Len(NewRepViewID) = 0 Then
       MsgBox(My.Resources.StructureFormMsgFieldObligatory, MsgBoxStyle.Exclamation, My.Application.Info.Title)
