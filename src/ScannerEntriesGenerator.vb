@@ -25,7 +25,7 @@ Public Class ScannerEntriesGenerator
             bw = B
         End If
 
-        ScanExcelSheet = New ScannerExcelReaderClass(A)
+        ScanExcelSheet = New ScannerExcelReaderClass(Args)
         ' Each reader ErrorCode indexes this list, so the list needs an entry for every code the
         ' reader can return. Entry 7 is a format text that takes the row and column.
         ErrorTxt = Args.ServiceScannerErrorTxt.Split(";"c)
