@@ -214,6 +214,7 @@ Partial Class ScannerForm
         '
         resources.ApplyResources(Me.HeadersCount, "HeadersCount")
         Me.HeadersCount.Name = "HeadersCount"
+        Me.HeadersCount.ReadOnly = True
         Me.HeadersCount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'ErrorCode
