@@ -152,6 +152,8 @@ Public Class ScannerListEngine
         If Terminating Then Return
         If e.Cancelled = True Then
         ElseIf Not e.Error Is Nothing Then
+            ' Resetting the remembered date to 1900 makes the next pass reread this model.
+            SetPrevModifDate(ListStatusExcelReader.ModelID, New Date(1900, 1, 1))
         Else
             Dim ResultId As Long = CType(e.Result, Long)
             Dim LiveScanModelR As MainStorageDataSet.LiveScanModelsRow = CommonFunctions.GetLiveScanModelRow(ResultId)
