@@ -80,6 +80,7 @@ Module ServiceSettingsOld
         Catch ex As Exception
             ' After this message the tables may be empty or partly filled. Settings without a row
             ' keep their defaults.
+            ModuleStarted = False
             MsgBox("Loading data from database failed !", MsgBoxStyle.Critical, My.Application.Info.Title)
         End Try
 
