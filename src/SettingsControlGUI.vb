@@ -60,7 +60,7 @@ Public Class SettingsControlGUI
         ApplyChanges = True
 
         With My.Settings
-            If AppLang <> .OptionsUILang Then
+            If AppLang <> "" AndAlso AppLang <> .OptionsUILang Then
                 .OptionsUILang = AppLang
                 AppReloadNeeded = True
             End If
