@@ -48,6 +48,8 @@ Public Class SettingsControlRepLines
 
         s.Save()
 
+        RepsRefreshNeeded = True
+
         Return True
 
     End Function
@@ -101,6 +103,8 @@ Public Class SettingsControlRepLines
             End Select
 
         End If
+
+        dlg.Dispose()
 
     End Sub
 
