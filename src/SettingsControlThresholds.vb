@@ -113,7 +113,7 @@ Public Class SettingsControlThresholds
     Private Sub btnColour012_Click(sender As Object, e As EventArgs) Handles btnColour0.Click, btnColour1.Click, btnColour2.Click
         '
         Dim butt As Button = TryCast(sender, Button)
-        Dim cDlg As New ColorDialog
+        Using cDlg As New ColorDialog
         Dim r = cDlg.ShowDialog()
 
         If r = Windows.Forms.DialogResult.OK Then
@@ -135,6 +135,7 @@ Public Class SettingsControlThresholds
             End Select
             '
         End If
+        End Using
 
     End Sub
 
@@ -295,39 +296,39 @@ Public Class SettingsControlThresholds
 
     ''' <summary>
     ''' Puts the default limits back into the boxes only; they reach the settings when ApplyChanges
-    ''' runs. CDec parses each default with the current culture.
+    ''' runs. Each default is parsed with the invariant culture.
     ''' </summary>
     Private Sub btnResetThresholds_Click(sender As Object, e As EventArgs) Handles btnResetThresholds.Click
         '
         Dim dfltSetts = My.Settings.Properties
         '
-        tbHigh11.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh11").DefaultValue), 0)
-        tbHigh12.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh12").DefaultValue), 0)
-        tbHigh13.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh13").DefaultValue), 0)
-        tbHigh14.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh14").DefaultValue), 0)
-        tbHigh15.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh15").DefaultValue), 0)
-        tbHigh16.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh16").DefaultValue), 0)
+        tbHigh11.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh11").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh12.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh12").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh13.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh13").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh14.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh14").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh15.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh15").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh16.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh16").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
         '
-        tbHigh21.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh21").DefaultValue), 0)
-        tbHigh22.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh22").DefaultValue), 0)
-        tbHigh23.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh23").DefaultValue), 0)
-        tbHigh24.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh24").DefaultValue), 0)
-        tbHigh25.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh25").DefaultValue), 0)
-        tbHigh26.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrHigh26").DefaultValue), 0)
+        tbHigh21.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh21").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh22.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh22").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh23.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh23").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh24.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh24").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh25.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh25").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbHigh26.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrHigh26").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
         '
-        tbLow11.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow11").DefaultValue), 0)
-        tbLow12.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow12").DefaultValue), 0)
-        tbLow13.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow13").DefaultValue), 0)
-        tbLow14.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow14").DefaultValue), 0)
-        tbLow15.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow15").DefaultValue), 0)
-        tbLow16.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow16").DefaultValue), 0)
+        tbLow11.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow11").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow12.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow12").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow13.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow13").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow14.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow14").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow15.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow15").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow16.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow16").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
         '
-        tbLow21.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow21").DefaultValue), 0)
-        tbLow22.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow22").DefaultValue), 0)
-        tbLow23.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow23").DefaultValue), 0)
-        tbLow24.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow24").DefaultValue), 0)
-        tbLow25.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow25").DefaultValue), 0)
-        tbLow26.Text = ToPercent(CDec(dfltSetts.Item("OptionsThrLow26").DefaultValue), 0)
+        tbLow21.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow21").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow22.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow22").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow23.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow23").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow24.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow24").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow25.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow25").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
+        tbLow26.Text = ToPercent(Convert.ToDecimal(dfltSetts.Item("OptionsThrLow26").DefaultValue, System.Globalization.CultureInfo.InvariantCulture), 0)
         '
     End Sub
 End Class
