@@ -62,9 +62,9 @@ Public Class SettingsControlXLSync
 
             With DataGridViewScanHdrs
                 For i = 0 To (HdrMax - 1)
-                    ' A ';' typed into a custom header splits into an extra entry on the next load
-                    ' and shifts every later header by one.
-                    s = s & ";" & .Rows.Item(i).Cells(2).Value.ToString
+                    ' A ';' typed into a custom header is dropped, because ';' separates the stored
+                    ' entries and would shift every later header by one on the next load.
+                    s = s & ";" & .Rows.Item(i).Cells(2).Value.ToString.Replace(";", "")
                 Next
             End With
 
@@ -81,7 +81,7 @@ Public Class SettingsControlXLSync
 
     Private Sub btnBrowseScanFolder_Click(sender As Object, _
                                           e As EventArgs) Handles btnBrowseScanFolder.Click
-        Dim FBD As New FolderBrowserDialog
+        Using FBD As New FolderBrowserDialog
 
         With FBD
             .ShowNewFolderButton = True
@@ -92,6 +92,7 @@ Public Class SettingsControlXLSync
             End If
 
         End With
+        End Using
     End Sub
 
     ''' <summary>
