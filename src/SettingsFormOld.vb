@@ -215,7 +215,8 @@ Public Class SettingsFormOld
         ' An empty rate counts as 1 before the numeric check. A non-numeric rate keeps focus in
         ' the box.
         If TextBoxExRate.Text = "" Then TextBoxExRate.Text = "1"
-        If Not IsNumeric(TextBoxExRate.Text) Then
+        Dim rate As Double
+        If Not Double.TryParse(TextBoxExRate.Text, rate) Then
             e.Cancel = True
             MsgBox(My.Resources.ActualsFormMsgNumValidError, MsgBoxStyle.Exclamation, My.Application.Info.Title)
         End If
