@@ -105,6 +105,8 @@ Module SettingsManager
         Public dtBasicNumericSettings As New MainStorageDataSet.BasicNumericSettingsDataTable
         Public dtBasicStringSettings As New MainStorageDataSet.BasicStringSettingsDataTable
 
+        Private mDbReadOk As Boolean = False
+
         Public Sub New()
 
             Try
@@ -134,6 +136,7 @@ Module SettingsManager
         Public Sub Load()
 
             DbToDt()
+            If Not mDbReadOk Then Exit Sub
             DtToMySettings()
 
         End Sub
@@ -144,6 +147,7 @@ Module SettingsManager
             ' place. Otherwise they would be added as new rows and sent to the database as
             ' inserts, not updates.
             DbToDt()
+            If Not mDbReadOk Then Exit Sub
             MySettingsToDt()
             DtToDb()
 
@@ -176,9 +180,12 @@ Module SettingsManager
                     .Fill(dtBasicStringSettings)
                 End With
 
+                mDbReadOk = True
+
 
             Catch ex As Exception
 
+                mDbReadOk = False
                 MsgBox("Error: Loading of settings from database failed !", MsgBoxStyle.Critical, My.Application.Info.Title)
 
             End Try
