@@ -611,7 +611,7 @@ Public Class UniViewParamsPanelControl
     ''' General data is saved without validation and always returns True.
     ''' </summary>
     Public Function PersistGeneralDataInDb() As Boolean
-        SwitchParamsChangedStatus(False)
+        If Not ParamsChanged Then SwitchParamsChangedStatus(False)
         ReadGeneralParamControls()
         Params.UpdateViewGeneralDataEntry()
         Return True
@@ -691,6 +691,8 @@ Public Class UniViewParamsPanelControl
                 If tscbCC.ComboBox.SelectedIndex = 0 Then
                     .CCID = ""
                     .CCStatus = 0
+                ElseIf tscbCC.ComboBox.SelectedIndex = -1 Then
+                    .Valid = False
                 Else
                     .CCID = CStr(tscbCC.ComboBox.SelectedValue)
                     .CCStatus = CCstatus.Selected
@@ -892,7 +894,7 @@ Public Class UniViewParamsPanelControl
                 With MyParentForm.ActiveViewDocker
                     ' The state is saved here so the else branch can restore it when edits are
                     ' cleared or saved.
-                    .OldState = .State  ' Store old state before going to edit mode
+                    If .State <> RepViewDocker.StateEnum.StateEdit Then .OldState = .State ' Store old state before going to edit mode
                     .State = RepViewDocker.StateEnum.StateEdit
                 End With
             End If
