@@ -47,7 +47,7 @@ Module UpdateEngine
                 My.Resources.MainStatusLblCheckingForUpdates
 
             If Async Then
-                If Not OnStartup Then MainWindow.MainProgressBar.Visible = True
+                If MainWindow IsNot Nothing AndAlso Not OnStartup Then MainWindow.MainProgressBar.Visible = True
                 ' Results arrive in AD_CheckForUpdateCompleted. Nothing is known yet, so False is
                 ' returned.
                 AD.CheckForUpdateAsync()
@@ -159,7 +159,7 @@ Module UpdateEngine
             End If
         Finally
             ' Runs for every outcome, so a manual check always leaves the label at Ready.
-            If Not OnStartup Then MainWindow.MainStatusLabel.Text = My.Resources.MainStatusLblReady
+            If MainWindow IsNot Nothing AndAlso Not OnStartup Then MainWindow.MainStatusLabel.Text = My.Resources.MainStatusLblReady
         End Try
     End Sub
 
@@ -215,9 +215,9 @@ Module UpdateEngine
 
     Private Sub AD_UpdateCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs) Handles AD.UpdateCompleted
         If Not OnStartup Then
-            If MainWindow.IsDisposed Then Exit Sub
-            If MainWindow IsNot Nothing Then MainWindow.Enabled = True
+            If MainWindow IsNot Nothing AndAlso MainWindow.IsDisposed Then Exit Sub
         End If
+        If MainWindow IsNot Nothing AndAlso Not MainWindow.IsDisposed Then MainWindow.Enabled = True
 
         UpdateProgressForm.Close()
 
