@@ -46,6 +46,9 @@ Module UpdateEngineOld
             MainWindow.MainStatusLabel.Text = ""
             Exit Sub
         Catch ex As Exception
+            If Not OnStartup Then
+                System.Windows.Forms.MessageBox.Show(My.Resources.AppUpdatesMsgUnknownError & vbLf & ex.Message)
+            End If
             MainWindow.MainStatusLabel.Text = ""
             Exit Sub
 
@@ -56,10 +59,10 @@ Module UpdateEngineOld
 
             If updateCheckInfo.IsUpdateRequired = True Then
 
-                ' A mandatory update gives no choice. The message shows MinimumRequiredVersion,
-                ' not AvailableVersion.
+                ' A mandatory update gives no choice. The message shows AvailableVersion,
+                ' the version that gets installed.
                 System.Windows.Forms.MessageBox.Show("This application has detected a mandatory update from your " _
-                    & "current version to version " & updateCheckInfo.MinimumRequiredVersion.ToString() & ". The " _
+                    & "current version to version " & updateCheckInfo.AvailableVersion.ToString() & ". The " _
                     & "application will now install the update and restart.", "Update Available", System.Windows.Forms.MessageBoxButtons.OK,
                     System.Windows.Forms.MessageBoxIcon.Information)
                 doUpdate = True
