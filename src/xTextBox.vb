@@ -117,7 +117,7 @@ Friend Class xTextBox
             ' CompareMethod.Text ignores case, so "A" matches the "a" in AllowOnlyStr. InStr
             ' returns 0 when the character is absent.
             pos = InStr(aString, e.KeyChar, CompareMethod.Text)
-            If pos = 0 Then
+            If pos = 0 AndAlso Not Char.IsControl(e.KeyChar) Then
                 e.Handled = True
             End If
         End If
@@ -128,6 +128,7 @@ Friend Class xTextBox
                 e.Handled = True
             End If
         End If
+        MyBase.OnKeyPress(e)
     End Sub
 
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
