@@ -57,14 +57,13 @@ Public Class AddSheetsForm
         For Each i As String In FilePaths
             Try
                 Dim fi As New IO.FileInfo(i)
-                ' Names starting with "~" are skipped. The extension tests below are
-                ' case-sensitive, so ".XLSX" gets the invalid-workbook message.
+                ' Names starting with "~" are skipped. The extension tests below ignore case.
                 If fi.Exists AndAlso Strings.Left(fi.Name, 1) <> "~" Then
                     Dim xf As New GemBox.Spreadsheet.ExcelFile
                     Try
-                        If fi.Extension = ".xls" Then
+                        If fi.Extension.ToLower = ".xls" Then
                             xf = GemBox.Spreadsheet.ExcelFile.Load(fi.FullName, GemBox.Spreadsheet.LoadOptions.XlsDefault)
-                        ElseIf fi.Extension = ".xlsx" OrElse fi.Extension = ".xlsm" Then
+                        ElseIf fi.Extension.ToLower = ".xlsx" OrElse fi.Extension.ToLower = ".xlsm" Then
                             xf = GemBox.Spreadsheet.ExcelFile.Load(fi.FullName, GemBox.Spreadsheet.LoadOptions.XlsxDefault)
                         Else
                             MsgBox(String.Format("The file {0} is not a valid Excel workbook!", fi.Name))

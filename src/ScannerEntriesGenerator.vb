@@ -337,11 +337,11 @@ Public Class DiscoverSheetsClass
         End If
         Try
             Dim FInfo As New System.IO.FileInfo(FullPath)
-            ' The extension comparison is case-sensitive. Any other extension leaves the workbook
+            ' The extension comparison ignores case. Any other extension leaves the workbook
             ' empty, so no sheet is found and False is returned.
-            If FInfo.Extension = ".xls" Then
+            If FInfo.Extension.ToLower = ".xls" Then
                 wbk.LoadXls(FullPath)
-            ElseIf FInfo.Extension = ".xlsx" Or FInfo.Extension = ".xlsm" Then
+            ElseIf FInfo.Extension.ToLower = ".xlsx" Or FInfo.Extension.ToLower = ".xlsm" Then
                 wbk.LoadXlsx(FullPath, XlsxOptions.PreserveKeepOpen)
             End If
         Catch ex As Exception

@@ -174,11 +174,11 @@ Public Class ScannerExcelReaderClass
             fi = New IO.FileInfo(FullPath)
 
             Try
-                ' The extension check is case-sensitive, and any other extension loads nothing
+                ' The extension check ignores case, and any other extension loads nothing
                 ' into EF.
-                If fi.Extension = ".xls" Then
+                If fi.Extension.ToLower = ".xls" Then
                     EF.LoadXls(FullPath)
-                ElseIf fi.Extension = ".xlsx" Or fi.Extension = ".xlsm" Then
+                ElseIf fi.Extension.ToLower = ".xlsx" Or fi.Extension.ToLower = ".xlsm" Then
                     EF.LoadXlsx(FullPath, XlsxOptions.PreserveMakeCopy)
                 End If
 
