@@ -162,7 +162,8 @@ Public Class SettingsControlGeneral
         ' A blank rate becomes 1 before the numeric check, so clearing the box never shows the
         ' error. Cancel keeps focus in the box until it holds a number.
         If TextBoxExRate.Text = "" Then TextBoxExRate.Text = "1"
-        If IsNumeric(TextBoxExRate.Text) = False Then
+        Dim rate As Double
+        If Not Double.TryParse(TextBoxExRate.Text, rate) Then
             e.Cancel = True
             MsgBox(My.Resources.ActualsFormMsgNumValidError, MsgBoxStyle.Exclamation, My.Application.Info.Title)
         End If
