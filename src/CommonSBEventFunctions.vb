@@ -626,9 +626,10 @@ Module CommonFunctions
             End If
         End If
 
-        ' Leading and trailing backslashes are removed so the "\" join below does not double them.
-        FolderName = FolderName.Trim("\")
-        If FolderNameISRelative Then FolderName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & FolderName
+        ' Trailing backslashes, and leading ones of a relative name, are removed so the "\" join
+        ' below does not double them. A network path keeps its leading "\\".
+        FolderName = FolderName.TrimEnd("\")
+        If FolderNameISRelative Then FolderName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & FolderName.TrimStart("\")
 
         Try
             CreatedFolderName = FolderName

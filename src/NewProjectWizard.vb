@@ -112,7 +112,7 @@ Public Class NewProjectWizard
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ProjectFolder = ""
 
-        Me.tbFolder.Text = Me.tbFolder.Text.Trim(New [Char]() {"\"c, " "c})
+        Me.tbFolder.Text = Me.tbFolder.Text.Trim(" "c).TrimEnd("\"c)
         Me.tbProjectName.Text = Me.tbProjectName.Text.Trim(New [Char]() {"\"c, " "c})
 
         Try

@@ -23,7 +23,7 @@ Module ScannerWbkAutoAdd
         Dim Scanner As New DiscoverSheetsClass
 
         Dim Options As IO.SearchOption = IO.SearchOption.TopDirectoryOnly
-        Dim DbFolder As String = My.Settings.AppDbFolder.Trim("\")
+        Dim DbFolder As String = My.Settings.AppDbFolder.TrimEnd("\")
 
         Dim ScannerDir As IO.DirectoryInfo
 
