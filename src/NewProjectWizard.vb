@@ -97,7 +97,7 @@ Public Class NewProjectWizard
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnBrowse.Click
-        Dim FolderName As New FolderBrowserDialog
+        Using FolderName As New FolderBrowserDialog
         With FolderName
             .ShowNewFolderButton = False
             .SelectedPath = Me.tbFolder.Text.Trim(New [Char]() {"\"c, " "c})
@@ -106,6 +106,7 @@ Public Class NewProjectWizard
                 Me.tbFolder.Text = .SelectedPath
             End If
         End With
+        End Using
 
     End Sub
 

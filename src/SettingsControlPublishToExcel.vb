@@ -107,12 +107,13 @@ Public Class SettingsControlPublishToExcel
     End Function
     '-------------------------------------------------------
     Private Sub btnBrowseExcelFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseExcelFolder.Click
-        Dim F As New FolderBrowserDialog
+        Using F As New FolderBrowserDialog
         With F
             .ShowNewFolderButton = True
             .SelectedPath = Trim(tbExcelFolder.Text)
             If .ShowDialog(Me) = DialogResult.OK Then tbExcelFolder.Text = .SelectedPath
         End With
+        End Using
     End Sub
     '-----------------------------
     Private Sub btnOpenFolder1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFolder1.Click
