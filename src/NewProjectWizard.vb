@@ -97,7 +97,7 @@ Public Class NewProjectWizard
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnBrowse.Click
-        Dim FolderName As New FolderBrowserDialog
+        Using FolderName As New FolderBrowserDialog
         With FolderName
             .ShowNewFolderButton = False
             .SelectedPath = Me.tbFolder.Text.Trim(New [Char]() {"\"c, " "c})
@@ -106,13 +106,14 @@ Public Class NewProjectWizard
                 Me.tbFolder.Text = .SelectedPath
             End If
         End With
+        End Using
 
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ProjectFolder = ""
 
-        Me.tbFolder.Text = Me.tbFolder.Text.Trim(New [Char]() {"\"c, " "c})
+        Me.tbFolder.Text = Me.tbFolder.Text.Trim(" "c).TrimEnd("\"c)
         Me.tbProjectName.Text = Me.tbProjectName.Text.Trim(New [Char]() {"\"c, " "c})
 
         Try
