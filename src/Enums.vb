@@ -70,8 +70,9 @@ Public Enum CCStatusEnum
 End Enum
 
 ''' <summary>
-''' FinRepViews.ColSetup, the index of the Columns combo: 0 periods, 1 totals, 2 periods then
-''' totals, 3 totals then periods, 4 each year's periods with its total.
+''' FinRepViews.ColSetup, the index of the Columns combo: 0 year totals, 1 periods, 2 totals then
+''' periods, 3 periods then totals, 4 each year's periods with its total (as the report and its
+''' transactions lay out their columns).
 ''' </summary>
 Public NotInheritable Class CommonViewEnums
     Public Enum ColSetupEnum
