@@ -105,8 +105,6 @@ Module SettingsManager
         Public dtBasicNumericSettings As New MainStorageDataSet.BasicNumericSettingsDataTable
         Public dtBasicStringSettings As New MainStorageDataSet.BasicStringSettingsDataTable
 
-        Private mDbReadOk As Boolean = False
-
         Public Sub New()
 
             Try
@@ -135,8 +133,7 @@ Module SettingsManager
 
         Public Sub Load()
 
-            DbToDt()
-            If Not mDbReadOk Then Exit Sub
+            If Not DbToDt() Then Exit Sub
             DtToMySettings()
 
         End Sub
@@ -146,14 +143,13 @@ Module SettingsManager
             ' The tables are filled first so that settings already stored are found and changed in
             ' place. Otherwise they would be added as new rows and sent to the database as
             ' inserts, not updates.
-            DbToDt()
-            If Not mDbReadOk Then Exit Sub
+            If Not DbToDt() Then Exit Sub
             MySettingsToDt()
             DtToDb()
 
         End Sub
 
-        Private Sub DbToDt()
+        Private Function DbToDt() As Boolean
 
             Try
 
@@ -180,17 +176,17 @@ Module SettingsManager
                     .Fill(dtBasicStringSettings)
                 End With
 
-                mDbReadOk = True
+                Return True
 
 
             Catch ex As Exception
 
-                mDbReadOk = False
                 MsgBox("Error: Loading of settings from database failed !", MsgBoxStyle.Critical, My.Application.Info.Title)
+                Return False
 
             End Try
 
-        End Sub
+        End Function
 
         Private Sub DtToDb()
 
