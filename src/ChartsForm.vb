@@ -41,9 +41,8 @@ Public Class ChartsForm
             ' Look for currently selected Viewcontrol
             If FormIsLoaded(RepViewerForm.Name) = 0 Then Exit Sub
             With RepViewerForm
-                SelTab = Nothing
-                If SelTab Is Nothing Then Exit Sub
-                SelViewCtrl = .RVD(CInt(Val(SelTab.Name))).UVC
+                If .ActiveViewDocker Is Nothing Then Exit Sub
+                SelViewCtrl = .ActiveViewDocker.UVC
             End With
         Else
             SelViewCtrl = OwnerControl

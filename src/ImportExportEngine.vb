@@ -266,6 +266,7 @@ Public Class ImportExportEngine
             If ImportFromFile(.dtRepTemplateLines) Then
 
                 'get rid of conflicts
+                Dim Confirmed As New List(Of String)
                 MainWindow.MainProgressBar.Visible = False
                 MainWindow.MainStatusLabel.Text = My.Resources.MainStatusLblValidatingData
 
@@ -281,12 +282,9 @@ Public Class ImportExportEngine
                                                             My.Application.Info.Title)
 
                         If result = MsgBoxResult.Yes Then
-                            ' Only templates that appear in the file are purged, each after its
-                            ' own confirmation. The first "No" aborts the whole import.
-                            If Not .PurgeRepTemplateLines(rrow.RepTemplateID) Then
-                                MsgBox("Internal sql error")
-                                Return False
-                            End If
+                            ' Only templates that appear in the file are purged, once every one
+                            ' of them is confirmed. The first "No" aborts the whole import.
+                            Confirmed.Add(rrow.RepTemplateID)
 
                         Else
                             ImportExportWizard.TextBoxLog.Text &= vbCrLf & "Import operation aborted by the user." & vbCrLf
@@ -296,6 +294,12 @@ Public Class ImportExportEngine
 
                     End If
 
+                Next
+                For Each ID As String In Confirmed
+                    If Not .PurgeRepTemplateLines(ID) Then
+                        MsgBox("Internal sql error")
+                        Return False
+                    End If
                 Next
 
                 For Each curRow As MainStorageDataSet.RepTemplateLinesRow In .dtRepTemplateLines.Rows
@@ -336,6 +340,8 @@ Public Class ImportExportEngine
 
                 ServiceMasterData.UpdateRepTemplates()
 
+            Else
+                Return False
             End If
 
         End With
@@ -702,6 +708,7 @@ Public Class ImportExportEngine
         Dim CurChr As Char = ImportExportWizard.TextBoxSepChr.Text
 
         Dim OutSt As System.IO.StreamWriter = Nothing
+        Dim GoodOrBad As Boolean = True
         Dim i As Integer
         Dim rline As Integer
         Dim RowCount As Integer
@@ -804,6 +811,7 @@ Public Class ImportExportEngine
 
                 .TextBoxLog.Text &= "All the records have been exported successfully."
             Catch ex As Exception
+                GoodOrBad = False
                 MsgBox("Export procedure internal error!", MsgBoxStyle.Critical, My.Application.Info.Title)
             End Try
         End With
@@ -818,7 +826,7 @@ Public Class ImportExportEngine
 
         MainWindow.MainStatusLabel.Text = My.Resources.MainStatusLblReady
 
-        Return True
+        Return GoodOrBad
 
     End Function
 

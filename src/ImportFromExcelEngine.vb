@@ -558,24 +558,28 @@ Public Class ImportFromExcelEngine
             Case "Accounts"
                 If My.Settings.p_UseStructureAccounts Then
                     Acc = MasterDataHelper.Accounts
+                    Acc.taAccounts.Connection.Open()
+                    Acc.taAccounts.Transaction = Acc.taAccounts.Connection.BeginTransaction()
                     Try
-                        ' Existing records are purged for every imported row before anything is
-                        ' written. An exception here returns False before Persist is called, so
-                        ' none of the imported rows are written.
+                        ' Existing records are purged for every imported row, then the imported rows
+                        ' are written, in one transaction: an exception in either rolls both back
+                        ' and returns False, so the stored records stay as they were.
                         For Each dr In Acc.dtAccounts.Rows
                             Acc.PurgeByAccountId(dr.AccountID)
                             ShowProgressInfo(True, Acc.dtAccounts.Rows.IndexOf(dr), Acc.dtAccounts.Rows.Count)
                         Next
-
+                        Acc.taAccounts.Update(Acc.dtAccounts)
+                        Acc.taAccounts.Transaction.Commit()
                     Catch ex
+                        Acc.taAccounts.Transaction.Rollback()
                         MsgBox("SQL error deleting records.", MsgBoxStyle.Critical, My.Application.Info.Title)
                         ShowProgressInfo(False)
                         LogIssue("Operation aborted.", "E")
                         Return False
+                    Finally
+                        Acc.taAccounts.Transaction = Nothing
+                        Acc.taAccounts.Connection.Close()
                     End Try
-                    ' Persist lies outside the Try, so a write error propagates to the caller
-                    ' instead of returning False.
-                    Acc.Persist()
                     Acc = Nothing
                     ' Master data is reloaded so that later lookups, such as centre headers in
                     ' HeaderIsValid, see the imported records.
@@ -591,18 +595,25 @@ Public Class ImportFromExcelEngine
             Case "Centres"
                 If My.Settings.p_UseStructureCostCentres Then
                     Ctr = MasterDataHelper.Centres
+                    Ctr.taCentres.Connection.Open()
+                    Ctr.taCentres.Transaction = Ctr.taCentres.Connection.BeginTransaction()
                     Try
                         For Each ccr In Ctr.dtCentres.Rows
                             Ctr.PurgeByCentreId(ccr.CentreID)
                             ShowProgressInfo(True, Ctr.dtCentres.Rows.IndexOf(ccr), Ctr.dtCentres.Rows.Count)
                         Next
+                        Ctr.taCentres.Update(Ctr.dtCentres)
+                        Ctr.taCentres.Transaction.Commit()
                     Catch ex
+                        Ctr.taCentres.Transaction.Rollback()
                         MsgBox("SQL error deleting records.", MsgBoxStyle.Critical, My.Application.Info.Title)
                         ShowProgressInfo(False)
                         LogIssue("Operation aborted.", "E")
                         Return False
+                    Finally
+                        Ctr.taCentres.Transaction = Nothing
+                        Ctr.taCentres.Connection.Close()
                     End Try
-                    Ctr.Persist()
                     Ctr = Nothing
                     ServiceMasterData.ReLoadMasterData()
                     ServiceGlobalVariables.ExecRqTrRecalcAll = True
@@ -616,18 +627,25 @@ Public Class ImportFromExcelEngine
             Case "Scenarios"
                 If My.Settings.p_UseStructureScenarios Then
                     Scn = MasterDataHelper.Scenarios
+                    Scn.taScenarios.Connection.Open()
+                    Scn.taScenarios.Transaction = Scn.taScenarios.Connection.BeginTransaction()
                     Try
                         For Each scr In Scn.dtScenarios.Rows
                             Scn.PurgeByScenarioId(scr.ScenarioID)
                             ShowProgressInfo(True, Scn.dtScenarios.Rows.IndexOf(scr), Scn.dtScenarios.Rows.Count)
                         Next
+                        Scn.taScenarios.Update(Scn.dtScenarios)
+                        Scn.taScenarios.Transaction.Commit()
                     Catch ex
+                        Scn.taScenarios.Transaction.Rollback()
                         MsgBox("SQL error deleting records.", MsgBoxStyle.Critical, My.Application.Info.Title)
                         ShowProgressInfo(False)
                         LogIssue("Operation aborted.", "E")
                         Return False
+                    Finally
+                        Scn.taScenarios.Transaction = Nothing
+                        Scn.taScenarios.Connection.Close()
                     End Try
-                    Scn.Persist()
                     Scn = Nothing
                     ServiceMasterData.ReLoadMasterData()
                     ServiceGlobalVariables.ExecRqTrRecalcAll = True
@@ -639,6 +657,8 @@ Public Class ImportFromExcelEngine
                 End If
 
             Case "Actuals"
+                ActualsHelper.HFI.taHFI.Connection.Open()
+                ActualsHelper.HFI.taHFI.Transaction = ActualsHelper.HFI.taHFI.Connection.BeginTransaction()
                 Try
                     'First delete all HFI rows matching the geography and period
                     If My.Settings.p_UseStructureCostCentres Then
@@ -652,13 +672,18 @@ Public Class ImportFromExcelEngine
                             ShowProgressInfo(True, ActualsHelper.HFI.dtHFI.Rows.IndexOf(hfi), ActualsHelper.HFI.dtHFI.Rows.Count)
                         Next
                     End If
+                    ActualsHelper.HFI.taHFI.Update(ActualsHelper.HFI.dtHFI)
+                    ActualsHelper.HFI.taHFI.Transaction.Commit()
                 Catch ex
+                    ActualsHelper.HFI.taHFI.Transaction.Rollback()
                     MsgBox("SQL error deleting records.", MsgBoxStyle.Critical, My.Application.Info.Title)
                     ShowProgressInfo(False)
                     LogIssue("Operation aborted.", "E")
                     Return False
+                Finally
+                    ActualsHelper.HFI.taHFI.Transaction = Nothing
+                    ActualsHelper.HFI.taHFI.Connection.Close()
                 End Try
-                ActualsHelper.HFI.UpdateHFI()
                 ServiceGlobalVariables.ExecRqTrActuals = True
         End Select
         ShowProgressInfo(False)

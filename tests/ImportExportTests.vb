@@ -20,7 +20,8 @@ Public Class ImportExportTests
     ''' collected in Boxes. Returns the log, or Nothing when Finish left the mapping page.
     ''' </summary>
     Private Shared Function RunWizard(Action As Integer, Modul As Integer, FilePath As String, Optional Scale As Integer = 0,
-                                      Optional Answer As DialogResult = DialogResult.OK, Optional Boxes As List(Of String) = Nothing) As String
+                                      Optional Answer As DialogResult = DialogResult.OK, Optional Boxes As List(Of String) = Nothing,
+                                      Optional Later As DialogResult = DialogResult.None) As String
         Dim W As ImportExportWizard = Forms.ImportExportWizard
         W.Show()
         Application.DoEvents()
@@ -36,7 +37,7 @@ Public Class ImportExportTests
         W.CheckBoxHeaderRow.Checked = True
         W.btnForward.PerformClick()
         Dim Tmr As Timer = Nothing
-        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr, Answer)
+        Dim Texts As List(Of String) = AnswerMessageBoxes(Tmr, Answer, Later)
         W.btnOK.PerformClick()
         Tmr.Stop()
         If Boxes IsNot Nothing Then Boxes.AddRange(Texts)
@@ -126,15 +127,23 @@ Public Class ImportExportTests
         Log = RunWizard(0, Actuals, WriteFile("Period;Account ID;Centre ID;Project ID;Credit;Amount", "2011.01;4000;C1;;C;"))
         Assert.Contains("Line: 1 Error: One of the compulsory fields is empty.", Log)
         Assert.Empty(Stored(Actuals))
+        ' a template file that cannot be read reports failure; an export that cannot be written too
+        Forms.ImportExportWizard.TextBoxPath.Text = Path.Combine(Path.GetTempPath(), "SolnoLixNoSuchFile.txt")
+        Forms.ImportExportWizard.TextBoxSepChr.Text = ";"
+        Assert.False(New ImportExportEngine().ImportRepTemplates())
+        Boxes.Clear()
+        Log = RunWizard(1, Actuals, Path.Combine(Path.GetTempPath(), "SolnoLixNoSuchFolder", "out.txt"), Boxes:=Boxes)
+        Assert.Contains("Export procedure internal error!", Boxes)
+        Assert.DoesNotContain(My.Resources.ImportExportEngineLogIntegrityComplete, Log)
     End Sub
 
     <Fact>
     Public Sub AnExistingTemplateIsReplacedOnlyWhenTheUserSaysYes()
         TestProject.Create("IETpl")
         Dim Header As String = "Template ID;FSI;Description 1;Level;Line order"
-        Dim Lines = Function() As String()
+        Dim Lines = Function(ID As String) As String()
                         Dim L As New RepTemplateLinesClass
-                        L.LoadRepTemplateLines("PL")
+                        L.LoadRepTemplateLines(ID)
                         Return L.dtRepTemplateLines.Rows.Cast(Of MainStorageDataSet.RepTemplateLinesRow).Select(Function(r) r.FSI & "|" & r.Description1).ToArray
                     End Function
         RunWizard(0, Templates, WriteFile(Header, "PL;S1;Sales;1;1"))
@@ -142,9 +151,17 @@ Public Class ImportExportTests
         Dim Log As String = RunWizard(0, Templates, WriteFile(Header, "PL;C1;Costs;1;1"), Answer:=DialogResult.No, Boxes:=Boxes)
         Assert.Equal({String.Format(My.Resources.ImportExportWizMsgTemplateAlreadyExists, "PL")}, Boxes)
         Assert.Contains("Import operation aborted by the user.", Log)
-        Assert.Equal({"S1|Sales"}, Lines())
+        Assert.Equal({"S1|Sales"}, Lines("PL"))
         RunWizard(0, Templates, WriteFile(Header, "PL;C1;Costs;1;1"), Answer:=DialogResult.Yes)
-        Assert.Equal({"C1|Costs"}, Lines())
+        Assert.Equal({"C1|Costs"}, Lines("PL"))
+        ' two templates in the file: yes to the first, no to the second keeps both as they were
+        RunWizard(0, Templates, WriteFile(Header, "BS;A1;Assets;1;1"))
+        Boxes.Clear()
+        Log = RunWizard(0, Templates, WriteFile(Header, "PL;S1;Sales;1;1", "BS;L1;Loans;1;1"), Answer:=DialogResult.Yes, Boxes:=Boxes, Later:=DialogResult.No)
+        Assert.Equal(2, Boxes.Count)
+        Assert.Contains("Import operation aborted by the user.", Log)
+        Assert.Equal({"C1|Costs"}, Lines("PL"))
+        Assert.Equal({"A1|Assets"}, Lines("BS"))
     End Sub
 
     <Fact>

@@ -115,6 +115,9 @@ Public Class ReportsTests
             Assert.Equal(150D, LineValue(Docker, "2", "2014M02"))
             Assert.True(Docker.UVC.DataGridView1.Visible)
             Assert.Same(Docker.UVC, Viewer.SplitContainerRight.Panel1.Controls.Cast(Of Control).First(Function(c) TypeOf c Is UniViewControl AndAlso c.Visible))
+            ' asked without a view, as when it is first shown, the charts panel charts the selected line of the active one
+            Global.SolnoLix.My.MyProject.Forms.ChartsForm.CreateChart()
+            Assert.True(Global.SolnoLix.My.MyProject.Forms.ChartsForm.Chart1.Visible)
 
             ' an edit of the parameters puts the view into edit mode; leaving it without a change restores the state
             Viewer.ParamsPanelCtrl.tscbFromYr.PerformClick()

@@ -94,8 +94,8 @@ Friend Module DialogAnswer
         Return Tmr
     End Function
 
-    ''' <summary>Closes message boxes with Answer as they open and collects their texts until Tmr is stopped.</summary>
-    Friend Function AnswerMessageBoxes(ByRef Tmr As Timer, Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
+    ''' <summary>Closes message boxes with Answer (those after the first with Later, when given) as they open and collects their texts until Tmr is stopped.</summary>
+    Friend Function AnswerMessageBoxes(ByRef Tmr As Timer, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Later As DialogResult = DialogResult.None) As List(Of String)
         Dim Texts As New List(Of String)
         Tmr = New Timer With {.Interval = 100}
         AddHandler Tmr.Tick, Sub()
@@ -103,7 +103,7 @@ Friend Module DialogAnswer
                                      If F.GetType.Name = "MessageBoxForm" AndAlso F.Visible Then
                                          Dim Fld As Reflection.FieldInfo = F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                          Texts.Add(If(Fld Is Nothing, F.Text, CStr(Fld.GetValue(F))))
-                                         F.DialogResult = Answer
+                                         F.DialogResult = If(Texts.Count > 1 AndAlso Later <> DialogResult.None, Later, Answer)
                                      End If
                                  Next
                              End Sub

@@ -62,6 +62,7 @@ Namespace Global.System.Data.SqlServerCe
             If _inner IsNot Nothing Then _inner.Dispose()
             _inner = New SqliteCommand(CommandText, Connection.Inner)
             _inner.CommandTimeout = CommandTimeout
+            If Transaction IsNot Nothing Then _inner.Transaction = Transaction.Inner
             For Each p As SqlCeParameter In _parameters
                 Dim value As Object = p.Value
                 If value Is Nothing Then value = DBNull.Value

@@ -78,7 +78,11 @@ Namespace Global.System.Data.SqlServerCe
         End Sub
 
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Throw New NotSupportedException()
+            Return New SqlCeTransaction(Me, Inner.BeginTransaction())
+        End Function
+
+        Public Shadows Function BeginTransaction() As SqlCeTransaction
+            Return DirectCast(BeginDbTransaction(IsolationLevel.Unspecified), SqlCeTransaction)
         End Function
 
         Protected Overrides Function CreateDbCommand() As DbCommand
