@@ -4,7 +4,6 @@ Public Class ChartsForm
     Dim dtSource As DataTable
     Dim SelGrid As DataGridView
     Dim SelViewCtrl As UniViewControl   ' Selected ViewControl
-    Dim SelTab As TabPage               ' Selected tab
     Dim SelRow As Integer               ' Selected row
     Dim ChartWidthMultiplier As Integer = 50     ' Each bar in the chart will be multiplied by this
     Private Sub ChartsForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
